@@ -1,0 +1,8 @@
+Public Class StartUpTests
+
+    <Fact>
+    Public Sub ConnectToDatabaseFailsForAMissingDatabase()
+        Assert.False(ConnectToDatabase("Data Source=/nonexistent;Initial Catalog=Missing"))
+    End Sub
+
+End Class
