@@ -789,6 +789,132 @@ Partial Friend NotInheritable Class clsappMainMenu
 
 #End Region
 
+#Region "GetDataSet"
+
+    ''' <summary>
+    ''' Returns the rows where every parameter equals its column (the name minus '@'), in
+    ''' MainMenuOrder. With no parameters every row is returned.
+    ''' </summary>
+    Friend Shared Function GetDataSet(ParamArray aspParams() As SqlParameter) As DataSet
+
+        Return GetDataSet(False, aspParams)
+
+    End Function
+
+
+    ''' <summary>
+    ''' Same as GetDataSet(aspParams), except that with blnWildcard True a String value is compared
+    ''' with LIKE, as in GetDataRowLike.
+    ''' </summary>
+    Friend Shared Function GetDataSet(ByVal blnWildcard As Boolean, ParamArray aspParams() As SqlParameter) As DataSet
+
+        Return FillDataSet("GetDataSet", "SELECT [MainMenuID], [MainMenuKey], [MainMenuDescription], [MainMenuGroup], [MainMenuLevel], [MainMenuOrder], [MainMenuPicture], [MainMenuIsActive], [MainMenuIsAssetInventory], [MainMenuIsTime], [MainMenuIsPOS] FROM [appMainMenu]", blnWildcard, aspParams)
+
+    End Function
+
+
+    ''' <summary>
+    ''' Returns the menu rows joined to their privilege links, so the parameters may also name the
+    ''' lnkPrivilegeMenu columns, e.g. "@PrivilegeID" and "@lnkPrivilegeMenuIsActive". The columns
+    ''' returned are those of appMainMenu, in MainMenuOrder.
+    ''' </summary>
+    Friend Shared Function GetDataSetMenu(ByVal blnWildcard As Boolean, ParamArray aspParams() As SqlParameter) As DataSet
+
+        Return FillDataSet("GetDataSetMenu", "SELECT [appMainMenu].[MainMenuID], [appMainMenu].[MainMenuKey], [appMainMenu].[MainMenuDescription], [appMainMenu].[MainMenuGroup], [appMainMenu].[MainMenuLevel], [appMainMenu].[MainMenuOrder], [appMainMenu].[MainMenuPicture], [appMainMenu].[MainMenuIsActive], [appMainMenu].[MainMenuIsAssetInventory], [appMainMenu].[MainMenuIsTime], [appMainMenu].[MainMenuIsPOS] FROM [appMainMenu] INNER JOIN [lnkPrivilegeMenu] ON [appMainMenu].[MainMenuID] = [lnkPrivilegeMenu].[MainMenuID]", blnWildcard, aspParams)
+
+    End Function
+
+
+    ''' <summary>
+    ''' Returns the row with guidMainMenuID as a DataSet, whose first table is empty when no row
+    ''' has that id.
+    ''' </summary>
+    Friend Shared Function GetRecord(ByVal guidMainMenuID As Guid) As DataSet
+
+        Return GetDataSet(New SqlParameter("@MainMenuID", guidMainMenuID))
+
+    End Function
+
+
+    ''' <summary>
+    ''' Runs strSelect with a WHERE built from the parameters (joined by AND) and ORDER BY
+    ''' MainMenuOrder, and returns the rows in a new DataSet. strMethod names the caller in the
+    ''' error message.
+    ''' </summary>
+    Private Shared Function FillDataSet(ByVal strMethod As String, ByVal strSelect As String, ByVal blnWildcard As Boolean, ByVal aspParams() As SqlParameter) As DataSet
+
+        '******************************************************
+        'TableName: appMainMenu
+        '******************************************************
+
+        Dim dsReturn As New DataSet
+
+        Try
+
+            'Build list of parameter names for inclusion in the SQL statement 
+            Dim alParamList As New System.Collections.Generic.List(Of String)
+            For Each spParam As SqlParameter In aspParams
+                If Not spParam.ParameterName.StartsWith("@") Then
+                    Throw New System.ApplicationException("Parameter name missing leading '@'. Parameter: " & spParam.ParameterName)
+                End If
+                If blnWildcard AndAlso TypeOf (spParam.Value) Is String Then
+                    alParamList.Add("[" & spParam.ParameterName.TrimStart("@"c) & "] LIKE " & spParam.ParameterName)
+                Else
+                    alParamList.Add("[" & spParam.ParameterName.TrimStart("@"c) & "] = " & spParam.ParameterName)
+                End If
+            Next
+
+            'Create the SQL query
+            Dim strSQL As String = strSelect
+
+            If alParamList.Count > 0 Then
+                strSQL += (" WHERE " _
+                            & (Join(alParamList.ToArray, " AND ")))
+            End If
+
+            strSQL += " ORDER BY [MainMenuOrder]"
+
+            'Use the app-defined connection string 
+            Using sqlConn As New SqlConnection(mdlStartUp.g_strConnectionString)
+
+                'Open the connection
+                sqlConn.Open()
+
+                'Create the SqlCommand object
+                Using sqlComm As New SqlCommand(strSQL, sqlConn)
+
+                    'Add the parameter array to the sqlCommand object
+                    sqlComm.Parameters.AddRange(aspParams)
+
+                    'Create the SqlDataAdapter object
+                    Using sqlDA As New SqlDataAdapter(sqlComm)
+
+                        'Fill the DataSet
+                        sqlDA.Fill(dsReturn, "appMainMenu")
+
+                    End Using
+
+                End Using
+
+                'Close connection
+                sqlConn.Close()
+
+            End Using
+
+        Catch ex As System.Threading.ThreadAbortException
+            Throw
+
+        Catch ex As Exception
+            Throw New System.ApplicationException("clsappMainMenu." & strMethod & ": Error retrieving data from table ""appMainMenu"": " & ex.Message, ex)
+
+        End Try
+
+        Return dsReturn
+
+    End Function
+
+#End Region
+
 
 #End Region
 

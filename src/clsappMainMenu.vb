@@ -1,4 +1,8 @@
 Partial Friend NotInheritable Class clsappMainMenu
+
+    ' Put in front of THIS_PROC in the error messages, so they read "clsappMainMenu.Insert: ...".
+    Private Const mstrERROR_MODULE_NAME As String = "clsappMainMenu."
+
     ''' <summary>
     ''' Insert overloads come in pairs: those without an ID create a new GUID and return it, and
     ''' those with guidMainMenuID store the caller's value. This one opens and closes its own

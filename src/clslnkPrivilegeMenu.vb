@@ -577,6 +577,97 @@ Partial Friend NotInheritable Class clslnkPrivilegeMenu
 	End Sub
 
 
+	'-----------------------------------------------------------------------------------------------
+	'	Method :	CheckMenu	
+	'	Purpose :	Tells whether the privilege already has a link to the menu
+	'-----------------------------------------------------------------------------------------------
+	Friend Shared Function CheckMenu(ByVal guidPrivilegeID As Guid, ByVal guidMainMenuID As Guid) As Boolean
+		Dim blnRetVal As Boolean = False
+		Try
+			Dim strSql As String = "SELECT COUNT(*) FROM [lnkPrivilegeMenu] WHERE [PrivilegeID] = @PrivilegeID AND [MainMenuID] = @MainMenuID"
+
+			' make the connection
+			Using objConnection As New SqlConnection(g_strConnectionString)
+				' open the connection
+				objConnection.Open()
+
+				Using cmCommand As New SqlCommand(strSql, objConnection)
+					cmCommand.Parameters.Add("@PrivilegeID", SqlDbType.UniqueIdentifier).Value = guidPrivilegeID
+					cmCommand.Parameters.Add("@MainMenuID", SqlDbType.UniqueIdentifier).Value = guidMainMenuID
+
+					' any link row, active or not, counts
+					blnRetVal = CInt(cmCommand.ExecuteScalar()) > 0
+				End Using
+
+				' close the connection
+				objConnection.Close()
+			End Using
+		Catch ex As Threading.ThreadAbortException
+			Throw
+		Catch ex As Exception
+			Throw New ApplicationException("clslnkPrivilegeMenu.CheckMenu: Error retrieving data from table ""lnkPrivilegeMenu"": " & ex.Message, ex)
+		End Try
+		Return blnRetVal
+	End Function
+
+	'-----------------------------------------------------------------------------------------------
+	'	Method :	GetDataSetPermission	
+	'	Purpose :	Lists the privilege's links to the menus of one level
+	'-----------------------------------------------------------------------------------------------
+	''' <summary>
+	''' Returns the privilege's links to the menu rows of level intMainMenuLevel, in MainMenuGroup
+	''' and MainMenuOrder, as lnkPrivilegeMenu (first, the link's id), MainMenuDescription,
+	''' MainMenuGroup, MainMenuLevel, MainMenuOrder, MainMenuIsActive and lnkPrivilegeMenuIsActive.
+	''' strModule "Time", "POS" or "Warehouse" keeps only the menus of that module; any other value
+	''' keeps all.
+	''' </summary>
+	Friend Shared Function GetDataSetPermission(ByVal guidPrivilegeID As Guid, ByVal intMainMenuLevel As Integer, ByVal strModule As String) As DataSet
+		Dim dsRetVal As New DataSet
+		Try
+			Dim strSql As String = "SELECT [lnkPrivilegeMenu].[lnkPrivilegeMenu], [appMainMenu].[MainMenuDescription], [appMainMenu].[MainMenuGroup], " &
+				"[appMainMenu].[MainMenuLevel], [appMainMenu].[MainMenuOrder], [appMainMenu].[MainMenuIsActive], [lnkPrivilegeMenu].[lnkPrivilegeMenuIsActive] " &
+				"FROM [lnkPrivilegeMenu] INNER JOIN [appMainMenu] ON [lnkPrivilegeMenu].[MainMenuID] = [appMainMenu].[MainMenuID] " &
+				"WHERE [lnkPrivilegeMenu].[PrivilegeID] = @PrivilegeID AND [appMainMenu].[MainMenuLevel] = @MainMenuLevel"
+
+			' the module setting picks the flag column of the menus to keep
+			Select Case strModule
+				Case "Time"
+					strSql = strSql & " AND [appMainMenu].[MainMenuIsTime] = 1"
+				Case "POS"
+					strSql = strSql & " AND [appMainMenu].[MainMenuIsPOS] = 1"
+				Case "Warehouse"
+					strSql = strSql & " AND [appMainMenu].[MainMenuIsAssetInventory] = 1"
+			End Select
+
+			strSql = strSql & " ORDER BY [appMainMenu].[MainMenuGroup], [appMainMenu].[MainMenuOrder]"
+
+			' make the connection
+			Using objConnection As New SqlConnection(g_strConnectionString)
+				' open the connection
+				objConnection.Open()
+
+				Using cmCommand As New SqlCommand(strSql, objConnection)
+					cmCommand.Parameters.Add("@PrivilegeID", SqlDbType.UniqueIdentifier).Value = guidPrivilegeID
+					cmCommand.Parameters.Add("@MainMenuLevel", SqlDbType.Int).Value = intMainMenuLevel
+
+					Using daAdapter As New SqlDataAdapter(cmCommand)
+						' each level gets its own table name, so that the tables of two levels can share a DataSet
+						daAdapter.Fill(dsRetVal, "lnkPrivilegeMenu" & intMainMenuLevel)
+					End Using
+				End Using
+
+				' close the connection
+				objConnection.Close()
+			End Using
+		Catch ex As Threading.ThreadAbortException
+			Throw
+		Catch ex As Exception
+			Throw New ApplicationException("clslnkPrivilegeMenu.GetDataSetPermission: Error retrieving data from table ""lnkPrivilegeMenu"": " & ex.Message, ex)
+		End Try
+		Return dsRetVal
+	End Function
+
+
 	#End Region 'Methods
 
 End Class 'clslnkPrivilegeMenu

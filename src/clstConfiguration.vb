@@ -595,6 +595,23 @@ Partial Friend NotInheritable Class clstConfiguration
     End Function
 
 
+    ''' <summary>
+    ''' Returns the ConfigurationValue stored under strConfigurationKey, or Nothing when no row has
+    ''' that key. It reads the row through GetDataRow.
+    ''' </summary>
+    ''' <param name="strConfigurationKey">Field: [ConfigurationKey]</param>
+    ''' <returns>The value text, or Nothing.</returns>
+    Friend Shared Function GetValue(ByVal strConfigurationKey As String) As String
+        Dim drtConfiguration As clsDrtConfiguration = GetDataRow(New SqlClient.SqlParameter("@ConfigurationKey", strConfigurationKey))
+
+        If drtConfiguration Is Nothing Then
+            Return Nothing
+        End If
+
+        Return CStr(drtConfiguration("ConfigurationValue"))
+    End Function
+
+
 #End Region
 
 

@@ -628,6 +628,78 @@ Partial Friend NotInheritable Class clstContactAddon
 
     End Function
 
+    ''' <summary>
+    ''' Returns the ContactAddonID of the contact's addon row, or Guid.Empty when the contact has
+    ''' none.
+    ''' </summary>
+    Friend Shared Function GetID(ByVal guidContactID As Guid) As Guid
+
+        Dim guidContactAddonID As Guid = Guid.Empty
+
+        Const c_strSQL As String = _
+            "SELECT TOP (1) [ContactAddonID] FROM [tContactAddon] WHERE [ContactID] = @ContactID"
+
+        Try
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlClient.SqlCommand(c_strSQL, scConnection)
+                    scCommand.Parameters.Add("@ContactID", SqlDbType.UniqueIdentifier).Value = guidContactID
+                    Dim objValue As Object = scCommand.ExecuteScalar()
+                    If objValue IsNot Nothing AndAlso objValue IsNot DBNull.Value Then
+                        guidContactAddonID = CType(objValue, Guid)
+                    End If
+                End Using
+                scConnection.Close()
+            End Using
+        Catch threadEx As System.Threading.ThreadAbortException
+            Throw
+        Catch ex As Exception
+            Throw New ApplicationException("clstContactAddon.GetID: Error retrieving data from table ""tContactAddon"": " & ex.Message, ex)
+        End Try
+
+        Return guidContactAddonID
+
+    End Function
+
+    ''' <summary>
+    ''' Returns the addon row guidContactAddonID, with every column of tContactAddon, as a DataSet
+    ''' whose first table is empty when there is no such row.
+    ''' </summary>
+    Friend Shared Function GetRecord(ByVal guidContactAddonID As Guid) As DataSet
+
+        Dim dsRetVal As New DataSet
+
+        Const c_strSQL As String = _
+            "SELECT" & _
+                " [ContactAddonID]" & _
+                ", [ContactID]" & _
+                ", [PaymentTypeID]" & _
+                ", [ContactAddonEmployeeNumber]" & _
+                ", [ContactAddonEmployeeCode]" & _
+                ", [ContactAddonIsActive]" & _
+            " FROM [tContactAddon] WHERE [ContactAddonID] = @ContactAddonID"
+
+        Try
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlClient.SqlCommand(c_strSQL, scConnection)
+                    scCommand.Parameters.Add("@ContactAddonID", SqlDbType.UniqueIdentifier).Value = guidContactAddonID
+                    Using sdaDataAdapter As New SqlClient.SqlDataAdapter(scCommand)
+                        sdaDataAdapter.Fill(dsRetVal, "tContactAddon")
+                    End Using
+                End Using
+                scConnection.Close()
+            End Using
+        Catch threadEx As System.Threading.ThreadAbortException
+            Throw
+        Catch ex As Exception
+            Throw New ApplicationException("clstContactAddon.GetRecord: Error retrieving data from table ""tContactAddon"": " & ex.Message, ex)
+        End Try
+
+        Return dsRetVal
+
+    End Function
+
 #End Region
 
 End Class

@@ -639,5 +639,89 @@ Partial Friend NotInheritable Class clstMessage
 
     End Function 
 
+    ''' <summary>
+    ''' Returns the messages to show now: active ones whose start is not after now and whose end
+    ''' is not before today, with every column of tMessage, oldest start first.
+    ''' </summary>
+    Friend Shared Function GetDailyMessages() As DataSet
+
+        Dim ReturnValue As New DataSet
+        Try
+            Dim _SqlStatement As String = "SELECT [MessageID], [MessageDescription], [ContactID], [MessageDateStart], [MessageDateEnd], [MessageIsActive] FROM [tMessage]" & _
+                                          " WHERE [MessageIsActive] = 1 AND [MessageDateStart] <= @Now AND [MessageDateEnd] >= @Today ORDER BY [MessageDateStart]"
+
+            Using _SqlConnection As New SqlClient.SqlConnection(g_strConnectionString)
+                _SqlConnection.Open()
+
+                Using _SqlCommand As New SqlClient.SqlCommand(_SqlStatement, _SqlConnection)
+                    _SqlCommand.Parameters.Add("@Now", SqlDbType.DateTime).Value = Now
+                    ' An end date stored without a time still counts for the whole of that day.
+                    _SqlCommand.Parameters.Add("@Today", SqlDbType.DateTime).Value = Today
+
+                    Using _SqlDataAdapter As New SqlClient.SqlDataAdapter(_SqlCommand)
+                        _SqlDataAdapter.Fill(ReturnValue, "tMessage")
+                    End Using
+
+                End Using
+
+                _SqlConnection.Close()
+
+            End Using
+
+        Catch _ThreadAbortException As System.Threading.ThreadAbortException
+            Throw
+        Catch _Exception As Exception
+            Throw New System.ApplicationException("clstMessage.GetDailyMessages: Error retrieving data from table ""tMessage"": " & _Exception.Message, _Exception)
+        End Try
+
+        Return ReturnValue
+
+    End Function
+
+    ''' <summary>
+    ''' Returns the messages where every parameter equals its column (the name minus '@'), with
+    ''' every column of tMessage. With no parameters every message is returned.
+    ''' </summary>
+    Friend Shared Function GetDataSet(ByVal ParamArray aspParams() As SqlClient.SqlParameter) As DataSet
+
+        Dim ReturnValue As New DataSet
+        Try
+            Dim _List As New List(Of String)
+            Dim _SqlStatement As String = "SELECT [MessageID], [MessageDescription], [ContactID], [MessageDateStart], [MessageDateEnd], [MessageIsActive] FROM [tMessage]"
+
+            For Each _SqlParameter As SqlClient.SqlParameter In aspParams
+                If Not _SqlParameter.ParameterName.StartsWith("@") Then
+                    Throw New ApplicationException("Parameter name missing leading '@'. Parameter: " & _SqlParameter.ParameterName)
+                End If
+                _List.Add("[" & _SqlParameter.ParameterName.TrimStart("@"c) & "] = " & _SqlParameter.ParameterName)
+            Next
+            If _List.Count > 0 Then _SqlStatement = _SqlStatement & " WHERE " & Join(_List.ToArray, " AND ")
+
+            Using _SqlConnection As New SqlClient.SqlConnection(g_strConnectionString)
+                _SqlConnection.Open()
+
+                Using _SqlCommand As New SqlClient.SqlCommand(_SqlStatement, _SqlConnection)
+                    _SqlCommand.Parameters.AddRange(aspParams)
+
+                    Using _SqlDataAdapter As New SqlClient.SqlDataAdapter(_SqlCommand)
+                        _SqlDataAdapter.Fill(ReturnValue, "tMessage")
+                    End Using
+
+                End Using
+
+                _SqlConnection.Close()
+
+            End Using
+
+        Catch _ThreadAbortException As System.Threading.ThreadAbortException
+            Throw
+        Catch _Exception As Exception
+            Throw New System.ApplicationException("clstMessage.GetDataSet: Error retrieving data from table ""tMessage"": " & _Exception.Message, _Exception)
+        End Try
+
+        Return ReturnValue
+
+    End Function
+
 #End Region
 End Class

@@ -155,4 +155,124 @@ Partial Friend NotInheritable Class clstPaymentType
         End Property
     End Class
 
+    '####################################################################################
+    '################################## Data Methods ####################################
+    '####################################################################################
+
+    ''' <summary>
+    ''' Inserts one payment type with the id chosen by the caller, on its own connection.
+    ''' </summary>
+    Friend Shared Sub Insert(ByVal guidPaymentTypeID As Guid, ByVal strPaymentTypeDescription As String, ByVal blnPaymentTypeRDOIsActive As Boolean, ByVal blnPaymentTypeSatExceptionIsActive As Boolean)
+        Try
+            Dim strSQL As String = "INSERT INTO [tPaymentType] ([PaymentTypeID], [PaymentTypeDescription], [PaymentTypeRDOIsActive], [PaymentTypeSatExceptionIsActive])" & _
+                                   " VALUES (@PaymentTypeID, @PaymentTypeDescription, @PaymentTypeRDOIsActive, @PaymentTypeSatExceptionIsActive)"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.Add("@PaymentTypeID", SqlDbType.UniqueIdentifier).Value = guidPaymentTypeID
+                    scCommand.Parameters.Add("@PaymentTypeDescription", SqlDbType.NVarChar).Value = strPaymentTypeDescription
+                    scCommand.Parameters.Add("@PaymentTypeRDOIsActive", SqlDbType.Bit).Value = blnPaymentTypeRDOIsActive
+                    scCommand.Parameters.Add("@PaymentTypeSatExceptionIsActive", SqlDbType.Bit).Value = blnPaymentTypeSatExceptionIsActive
+                    scCommand.ExecuteNonQuery()
+                End Using
+                scConnection.Close()
+            End Using
+        Catch exThreadAbort As System.Threading.ThreadAbortException
+            Throw
+        Catch exError As Exception
+            Throw New ApplicationException("clstPaymentType.Insert: Error inserting record to table ""tPaymentType"": " & exError.Message, exError)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Overwrites the description and both flags of the payment type guidPaymentTypeID.
+    ''' </summary>
+    Friend Shared Sub Update(ByVal guidPaymentTypeID As Guid, ByVal strPaymentTypeDescription As String, ByVal blnPaymentTypeRDOIsActive As Boolean, ByVal blnPaymentTypeSatExceptionIsActive As Boolean)
+        Try
+            Dim strSQL As String = "UPDATE [tPaymentType] SET [PaymentTypeDescription] = @PaymentTypeDescription, [PaymentTypeRDOIsActive] = @PaymentTypeRDOIsActive" & _
+                                   ", [PaymentTypeSatExceptionIsActive] = @PaymentTypeSatExceptionIsActive WHERE [PaymentTypeID] = @PaymentTypeID"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.Add("@PaymentTypeID", SqlDbType.UniqueIdentifier).Value = guidPaymentTypeID
+                    scCommand.Parameters.Add("@PaymentTypeDescription", SqlDbType.NVarChar).Value = strPaymentTypeDescription
+                    scCommand.Parameters.Add("@PaymentTypeRDOIsActive", SqlDbType.Bit).Value = blnPaymentTypeRDOIsActive
+                    scCommand.Parameters.Add("@PaymentTypeSatExceptionIsActive", SqlDbType.Bit).Value = blnPaymentTypeSatExceptionIsActive
+                    scCommand.ExecuteNonQuery()
+                End Using
+                scConnection.Close()
+            End Using
+        Catch exThreadAbort As System.Threading.ThreadAbortException
+            Throw
+        Catch exError As Exception
+            Throw New ApplicationException("clstPaymentType.Update: Error updating record in table ""tPaymentType"": " & exError.Message, exError)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Returns every payment type with all columns of tPaymentType, in order of description.
+    ''' </summary>
+    Friend Shared Function GetDataSet() As DataSet
+        Dim dsRetVal As New DataSet
+        Try
+            Dim strSQL As String = "SELECT [PaymentTypeID], [PaymentTypeDescription], [PaymentTypeRDOIsActive], [PaymentTypeSatExceptionIsActive]" & _
+                                   " FROM [tPaymentType] ORDER BY [PaymentTypeDescription]"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+                    Using sdaAdapter As New SqlClient.SqlDataAdapter(scCommand)
+                        sdaAdapter.Fill(dsRetVal, "tPaymentType")
+                    End Using
+                End Using
+                scConnection.Close()
+            End Using
+        Catch exThreadAbort As System.Threading.ThreadAbortException
+            Throw
+        Catch exError As Exception
+            Throw New ApplicationException("clstPaymentType.GetDataSet: Error retrieving data from table ""tPaymentType"": " & exError.Message, exError)
+        End Try
+        Return dsRetVal
+    End Function
+
+    ''' <summary>
+    ''' Returns the hours that the contact's payment type sets for the weekday of dtDate: the
+    ''' tlnkPaymentDay row (every column) reached through the contact's active tContactAddon row and
+    ''' the tDay row named like that weekday ("Monday" ... "Sunday"). The table is empty when the
+    ''' contact has no active addon.
+    ''' </summary>
+    Friend Shared Function GetRecord(ByVal guidContactID As Guid, ByVal dtDate As Date) As DataSet
+        Dim dsRetVal As New DataSet
+        Try
+            Dim strSQL As String = "SELECT [tlnkPaymentDay].[lnkPaymentDayID], [tlnkPaymentDay].[PaymentTypeID], [tlnkPaymentDay].[DayID], [tlnkPaymentDay].[lnkPaymentDayMYOB]" & _
+                                   ", [tlnkPaymentDay].[lnkPaymentDayOthers], [tlnkPaymentDay].[lnkPaymentDayNormal], [tlnkPaymentDay].[lnkPaymentDayOneHalf], [tlnkPaymentDay].[lnkPaymentDayTwo]" & _
+                                   ", [tlnkPaymentDay].[lnkPaymentDayTwoHalf], [tlnkPaymentDay].[lnkPaymentDayBreakDefault], [tlnkPaymentDay].[lnkPaymentDayIsActive]" & _
+                                   ", [tlnkPaymentDay].[lnkPaymentDayCreateDate], [tlnkPaymentDay].[lnkPaymentDayModifiedDate]" & _
+                                   " FROM [tContactAddon] INNER JOIN [tlnkPaymentDay] ON [tContactAddon].[PaymentTypeID] = [tlnkPaymentDay].[PaymentTypeID]" & _
+                                   " INNER JOIN [tDay] ON [tlnkPaymentDay].[DayID] = [tDay].[DayID]" & _
+                                   " WHERE [tContactAddon].[ContactID] = @ContactID AND [tContactAddon].[ContactAddonIsActive] = 1" & _
+                                   " AND [tDay].[DayDescription] = @DayDescription"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.Add("@ContactID", SqlDbType.UniqueIdentifier).Value = guidContactID
+                    ' DayOfWeek.ToString gives the English day name whatever the culture.
+                    scCommand.Parameters.Add("@DayDescription", SqlDbType.NVarChar).Value = dtDate.DayOfWeek.ToString
+                    Using sdaAdapter As New SqlClient.SqlDataAdapter(scCommand)
+                        sdaAdapter.Fill(dsRetVal, "tlnkPaymentDay")
+                    End Using
+                End Using
+                scConnection.Close()
+            End Using
+        Catch exThreadAbort As System.Threading.ThreadAbortException
+            Throw
+        Catch exError As Exception
+            Throw New ApplicationException("clstPaymentType.GetRecord: Error retrieving data from table ""tlnkPaymentDay"": " & exError.Message, exError)
+        End Try
+        Return dsRetVal
+    End Function
+
 End Class

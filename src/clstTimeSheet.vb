@@ -548,4 +548,97 @@ Partial Friend NotInheritable Class clstTimeSheet
 #End Region
 
 
+#Region " Delete "
+
+    ''' <summary>
+    ''' Deletes the time sheet row guidTimeSheetID. An id with no row deletes nothing.
+    ''' </summary>
+    Friend Shared Sub Delete(ByVal guidTimeSheetID As Guid)
+
+        Try
+
+            Dim strQuery As String = "DELETE FROM [tTimeSheet] WHERE [TimeSheetID] = @TimeSheetID"
+
+            Using cnConnection As New SqlConnection(g_strConnectionString)
+                cnConnection.Open()
+
+                Using cmdCommand As New SqlCommand(strQuery, cnConnection)
+                    cmdCommand.Parameters.Add("@TimeSheetID", SqlDbType.UniqueIdentifier).Value = guidTimeSheetID
+                    cmdCommand.ExecuteNonQuery()
+                End Using
+
+                cnConnection.Close()
+            End Using
+
+        Catch thrdAbort As System.Threading.ThreadAbortException
+            Throw
+        Catch excError As Exception
+            Throw New System.ApplicationException("clstTimeSheet.Delete: Error deleting record from table ""tTimeSheet"": " & excError.Message, excError)
+        End Try
+
+    End Sub
+
+#End Region
+
+#Region " Select "
+
+    ''' <summary>
+    ''' Returns the time sheet rows (every column of tTimeSheet) whose start time falls in the seven
+    ''' days from the day of dtWeekStart, in order of start time. guidContactID limits them to one
+    ''' contact; Guid.Empty (Nothing) gives every contact.
+    ''' </summary>
+    Friend Shared Function GetDataSetWeeklyView(ByVal guidContactID As Guid, ByVal dtWeekStart As Date) As DataSet
+
+        Dim dsRetVal As New DataSet
+
+        Try
+
+            Dim strQuery As String = "SELECT [TimeSheetID], [ContactID], [TimeSheetStartTime], [TimeSheetEndTime], " & _
+                "[TimeSheetShiftTotal], [TimeSheetBreakTotal], " & _
+                "[TimeSheetNormalTime], [TimeSheetOneHalfTimes], " & _
+                "[TimeSheetTwoTimes], [TimeSheetTwoHalfTimes], " & _
+                "[TimeSheetSickTime], [TimeSheetAnnualTime], " & _
+                "[TimeSheetOtherTime], [TimeSheetRDO], " & _
+                "[TimeSheetIsSentToMYOB], [TimeSheetSentToMYOBDate], " & _
+                "[TimeSheetComment] FROM [tTimeSheet] " & _
+                "WHERE [TimeSheetStartTime] >= @WeekStart AND [TimeSheetStartTime] < @WeekEnd"
+
+            If guidContactID <> Guid.Empty Then
+                strQuery = strQuery & " AND [ContactID] = @ContactID"
+            End If
+
+            strQuery = strQuery & " ORDER BY [TimeSheetStartTime]"
+
+            Using cnConnection As New SqlConnection(g_strConnectionString)
+                cnConnection.Open()
+
+                Using cmdCommand As New SqlCommand(strQuery, cnConnection)
+                    ' The week is whole days: the time of day of dtWeekStart is dropped.
+                    cmdCommand.Parameters.Add("@WeekStart", SqlDbType.DateTime).Value = dtWeekStart.Date
+                    cmdCommand.Parameters.Add("@WeekEnd", SqlDbType.DateTime).Value = dtWeekStart.Date.AddDays(7)
+                    If guidContactID <> Guid.Empty Then
+                        cmdCommand.Parameters.Add("@ContactID", SqlDbType.UniqueIdentifier).Value = guidContactID
+                    End If
+
+                    Using sdaAdapter As New SqlDataAdapter(cmdCommand)
+                        sdaAdapter.Fill(dsRetVal, "tTimeSheet")
+                    End Using
+                End Using
+
+                cnConnection.Close()
+            End Using
+
+        Catch thrdAbort As System.Threading.ThreadAbortException
+            Throw
+        Catch excError As Exception
+            Throw New System.ApplicationException("clstTimeSheet.GetDataSetWeeklyView: Error retrieving data from table ""tTimeSheet"": " & excError.Message, excError)
+        End Try
+
+        Return dsRetVal
+
+    End Function
+
+#End Region
+
+
 End Class

@@ -592,4 +592,87 @@ Partial Friend NotInheritable Class clstTransactionType
 
 #End Region
 
+#Region " GetDataSet and GetID Methods "
+
+    ''' <summary>
+    ''' Returns the transaction types whose active flag equals blnTransactionTypeIsActive, with
+    ''' every column of tTransactionType, in TransactionTypeOrder.
+    ''' </summary>
+    Friend Shared Function GetDataSet(ByVal blnTransactionTypeIsActive As Boolean) As DataSet
+        Dim dsCurrent As New DataSet
+        Try
+
+            Dim strSQL As String = "SELECT [TransactionTypeID], [TransactionTypeDescription], [TransactionTypeIsActive], [TransactionTypeOrder] " & _
+                                    "FROM [tTransactionType] WHERE [TransactionTypeIsActive] = @TransactionTypeIsActive ORDER BY [TransactionTypeOrder]"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+
+                scConnection.Open()
+
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+
+                    scCommand.Parameters.Add("@TransactionTypeIsActive", SqlDbType.Bit).Value = blnTransactionTypeIsActive
+
+                    Using sdaAdapter As New SqlClient.SqlDataAdapter(scCommand)
+
+                        sdaAdapter.Fill(dsCurrent, "tTransactionType")
+
+                    End Using
+
+                End Using
+
+                scConnection.Close()
+
+            End Using
+
+            Return dsCurrent
+
+        Catch excp As System.Threading.ThreadAbortException
+            Throw
+        Catch excp As Exception
+            Throw New ApplicationException("clstTransactionType.GetDataSet: Error retrieving data from table ""tTransactionType"": " & excp.Message, excp)
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Returns the id of the transaction type described as strTransactionTypeDescription (for
+    ''' example "Start Shift"), or Guid.Empty when there is none.
+    ''' </summary>
+    Friend Shared Function GetID(ByVal strTransactionTypeDescription As String) As System.Guid
+        Dim guidTransactionTypeID As System.Guid = System.Guid.Empty
+        Try
+
+            Dim strSQL As String = "SELECT TOP (1) [TransactionTypeID] FROM [tTransactionType] " & _
+                                    "WHERE [TransactionTypeDescription] = @TransactionTypeDescription"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+
+                scConnection.Open()
+
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+
+                    scCommand.Parameters.Add("@TransactionTypeDescription", SqlDbType.NVarChar).Value = strTransactionTypeDescription
+
+                    Dim objValue As Object = scCommand.ExecuteScalar()
+                    If objValue IsNot Nothing AndAlso objValue IsNot DBNull.Value Then
+                        guidTransactionTypeID = CType(objValue, System.Guid)
+                    End If
+
+                End Using
+
+                scConnection.Close()
+
+            End Using
+
+            Return guidTransactionTypeID
+
+        Catch excp As System.Threading.ThreadAbortException
+            Throw
+        Catch excp As Exception
+            Throw New ApplicationException("clstTransactionType.GetID: Error retrieving data from table ""tTransactionType"": " & excp.Message, excp)
+        End Try
+    End Function
+
+#End Region
+
 End Class

@@ -508,4 +508,178 @@ Partial Friend NotInheritable Class clstlnkPaymentDay
 
 #End Region
 
+#Region "Methods"
+
+    ''' <summary>
+    ''' Inserts one payment day link on its own connection and returns the new lnkPaymentDayID.
+    ''' The hours are in hours, e.g. 7.5.
+    ''' </summary>
+    Friend Shared Function Insert(ByVal guidPaymentTypeID As Guid, _
+                                  ByVal guidDayID As Guid, _
+                                  ByVal strlnkPaymentDayMYOB As String, _
+                                  ByVal declnkPaymentDayOthers As Decimal, _
+                                  ByVal declnkPaymentDayNormal As Decimal, _
+                                  ByVal declnkPaymentDayOneHalf As Decimal, _
+                                  ByVal declnkPaymentDayTwo As Decimal, _
+                                  ByVal declnkPaymentDayTwoHalf As Decimal, _
+                                  ByVal declnkPaymentDayBreakDefault As Decimal, _
+                                  ByVal blnlnkPaymentDayIsActive As Boolean, _
+                                  ByVal dtlnkPaymentDayCreateDate As Date, _
+                                  ByVal dtlnkPaymentDayModifiedDate As Date) As Guid
+
+        Dim guidlnkPaymentDayID As Guid = Guid.NewGuid()
+
+        Try
+
+            Dim strSQL As String = "INSERT INTO [tlnkPaymentDay] ([lnkPaymentDayID], [PaymentTypeID], [DayID], [lnkPaymentDayMYOB], [lnkPaymentDayOthers]" & _
+                                   ", [lnkPaymentDayNormal], [lnkPaymentDayOneHalf], [lnkPaymentDayTwo], [lnkPaymentDayTwoHalf], [lnkPaymentDayBreakDefault]" & _
+                                   ", [lnkPaymentDayIsActive], [lnkPaymentDayCreateDate], [lnkPaymentDayModifiedDate])" & _
+                                   " VALUES (@lnkPaymentDayID, @PaymentTypeID, @DayID, @lnkPaymentDayMYOB, @lnkPaymentDayOthers" & _
+                                   ", @lnkPaymentDayNormal, @lnkPaymentDayOneHalf, @lnkPaymentDayTwo, @lnkPaymentDayTwoHalf, @lnkPaymentDayBreakDefault" & _
+                                   ", @lnkPaymentDayIsActive, @lnkPaymentDayCreateDate, @lnkPaymentDayModifiedDate)"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+
+                scConnection.Open()
+
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+
+                    scCommand.Parameters.Add("@lnkPaymentDayID", SqlDbType.UniqueIdentifier).Value = guidlnkPaymentDayID
+                    scCommand.Parameters.Add("@PaymentTypeID", SqlDbType.UniqueIdentifier).Value = guidPaymentTypeID
+                    scCommand.Parameters.Add("@DayID", SqlDbType.UniqueIdentifier).Value = guidDayID
+                    scCommand.Parameters.Add("@lnkPaymentDayMYOB", SqlDbType.NVarChar).Value = strlnkPaymentDayMYOB
+                    scCommand.Parameters.Add("@lnkPaymentDayOthers", SqlDbType.Decimal).Value = declnkPaymentDayOthers
+                    scCommand.Parameters.Add("@lnkPaymentDayNormal", SqlDbType.Decimal).Value = declnkPaymentDayNormal
+                    scCommand.Parameters.Add("@lnkPaymentDayOneHalf", SqlDbType.Decimal).Value = declnkPaymentDayOneHalf
+                    scCommand.Parameters.Add("@lnkPaymentDayTwo", SqlDbType.Decimal).Value = declnkPaymentDayTwo
+                    scCommand.Parameters.Add("@lnkPaymentDayTwoHalf", SqlDbType.Decimal).Value = declnkPaymentDayTwoHalf
+                    scCommand.Parameters.Add("@lnkPaymentDayBreakDefault", SqlDbType.Decimal).Value = declnkPaymentDayBreakDefault
+                    scCommand.Parameters.Add("@lnkPaymentDayIsActive", SqlDbType.Bit).Value = blnlnkPaymentDayIsActive
+                    scCommand.Parameters.Add("@lnkPaymentDayCreateDate", SqlDbType.DateTime).Value = dtlnkPaymentDayCreateDate
+                    scCommand.Parameters.Add("@lnkPaymentDayModifiedDate", SqlDbType.DateTime).Value = dtlnkPaymentDayModifiedDate
+
+                    scCommand.ExecuteNonQuery()
+
+                End Using
+
+                scConnection.Close()
+
+            End Using
+
+        Catch exThreadAbort As System.Threading.ThreadAbortException
+            Throw
+        Catch exError As Exception
+            Throw New ApplicationException("clstlnkPaymentDay.Insert: Error inserting record to table ""tlnkPaymentDay"": " & exError.Message, exError)
+        End Try
+
+        Return guidlnkPaymentDayID
+
+    End Function
+
+    ''' <summary>
+    ''' Overwrites every column of the link guidlnkPaymentDayID, the create date included.
+    ''' </summary>
+    Friend Shared Sub Update(ByVal guidlnkPaymentDayID As Guid, _
+                             ByVal guidPaymentTypeID As Guid, _
+                             ByVal guidDayID As Guid, _
+                             ByVal strlnkPaymentDayMYOB As String, _
+                             ByVal declnkPaymentDayOthers As Decimal, _
+                             ByVal declnkPaymentDayNormal As Decimal, _
+                             ByVal declnkPaymentDayOneHalf As Decimal, _
+                             ByVal declnkPaymentDayTwo As Decimal, _
+                             ByVal declnkPaymentDayTwoHalf As Decimal, _
+                             ByVal declnkPaymentDayBreakDefault As Decimal, _
+                             ByVal blnlnkPaymentDayIsActive As Boolean, _
+                             ByVal dtlnkPaymentDayCreateDate As Date, _
+                             ByVal dtlnkPaymentDayModifiedDate As Date)
+
+        Try
+
+            Dim strSQL As String = "UPDATE [tlnkPaymentDay] SET [PaymentTypeID] = @PaymentTypeID, [DayID] = @DayID, [lnkPaymentDayMYOB] = @lnkPaymentDayMYOB" & _
+                                   ", [lnkPaymentDayOthers] = @lnkPaymentDayOthers, [lnkPaymentDayNormal] = @lnkPaymentDayNormal, [lnkPaymentDayOneHalf] = @lnkPaymentDayOneHalf" & _
+                                   ", [lnkPaymentDayTwo] = @lnkPaymentDayTwo, [lnkPaymentDayTwoHalf] = @lnkPaymentDayTwoHalf, [lnkPaymentDayBreakDefault] = @lnkPaymentDayBreakDefault" & _
+                                   ", [lnkPaymentDayIsActive] = @lnkPaymentDayIsActive, [lnkPaymentDayCreateDate] = @lnkPaymentDayCreateDate" & _
+                                   ", [lnkPaymentDayModifiedDate] = @lnkPaymentDayModifiedDate WHERE [lnkPaymentDayID] = @lnkPaymentDayID"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+
+                scConnection.Open()
+
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+
+                    scCommand.Parameters.Add("@lnkPaymentDayID", SqlDbType.UniqueIdentifier).Value = guidlnkPaymentDayID
+                    scCommand.Parameters.Add("@PaymentTypeID", SqlDbType.UniqueIdentifier).Value = guidPaymentTypeID
+                    scCommand.Parameters.Add("@DayID", SqlDbType.UniqueIdentifier).Value = guidDayID
+                    scCommand.Parameters.Add("@lnkPaymentDayMYOB", SqlDbType.NVarChar).Value = strlnkPaymentDayMYOB
+                    scCommand.Parameters.Add("@lnkPaymentDayOthers", SqlDbType.Decimal).Value = declnkPaymentDayOthers
+                    scCommand.Parameters.Add("@lnkPaymentDayNormal", SqlDbType.Decimal).Value = declnkPaymentDayNormal
+                    scCommand.Parameters.Add("@lnkPaymentDayOneHalf", SqlDbType.Decimal).Value = declnkPaymentDayOneHalf
+                    scCommand.Parameters.Add("@lnkPaymentDayTwo", SqlDbType.Decimal).Value = declnkPaymentDayTwo
+                    scCommand.Parameters.Add("@lnkPaymentDayTwoHalf", SqlDbType.Decimal).Value = declnkPaymentDayTwoHalf
+                    scCommand.Parameters.Add("@lnkPaymentDayBreakDefault", SqlDbType.Decimal).Value = declnkPaymentDayBreakDefault
+                    scCommand.Parameters.Add("@lnkPaymentDayIsActive", SqlDbType.Bit).Value = blnlnkPaymentDayIsActive
+                    scCommand.Parameters.Add("@lnkPaymentDayCreateDate", SqlDbType.DateTime).Value = dtlnkPaymentDayCreateDate
+                    scCommand.Parameters.Add("@lnkPaymentDayModifiedDate", SqlDbType.DateTime).Value = dtlnkPaymentDayModifiedDate
+
+                    scCommand.ExecuteNonQuery()
+
+                End Using
+
+                scConnection.Close()
+
+            End Using
+
+        Catch exThreadAbort As System.Threading.ThreadAbortException
+            Throw
+        Catch exError As Exception
+            Throw New ApplicationException("clstlnkPaymentDay.Update: Error updating record in table ""tlnkPaymentDay"": " & exError.Message, exError)
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Returns the links of the payment type guidPaymentTypeID, one per day, with every column of
+    ''' tlnkPaymentDay.
+    ''' </summary>
+    Friend Shared Function GetDataSet(ByVal guidPaymentTypeID As Guid) As DataSet
+
+        Dim dsRetVal As New DataSet
+
+        Try
+
+            Dim strSQL As String = "SELECT [lnkPaymentDayID], [PaymentTypeID], [DayID], [lnkPaymentDayMYOB], [lnkPaymentDayOthers]" & _
+                                   ", [lnkPaymentDayNormal], [lnkPaymentDayOneHalf], [lnkPaymentDayTwo], [lnkPaymentDayTwoHalf], [lnkPaymentDayBreakDefault]" & _
+                                   ", [lnkPaymentDayIsActive], [lnkPaymentDayCreateDate], [lnkPaymentDayModifiedDate]" & _
+                                   " FROM [tlnkPaymentDay] WHERE [PaymentTypeID] = @PaymentTypeID"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+
+                scConnection.Open()
+
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+
+                    scCommand.Parameters.Add("@PaymentTypeID", SqlDbType.UniqueIdentifier).Value = guidPaymentTypeID
+
+                    Using sdaAdapter As New SqlClient.SqlDataAdapter(scCommand)
+                        sdaAdapter.Fill(dsRetVal, "tlnkPaymentDay")
+                    End Using
+
+                End Using
+
+                scConnection.Close()
+
+            End Using
+
+        Catch exThreadAbort As System.Threading.ThreadAbortException
+            Throw
+        Catch exError As Exception
+            Throw New ApplicationException("clstlnkPaymentDay.GetDataSet: Error retrieving data from table ""tlnkPaymentDay"": " & exError.Message, exError)
+        End Try
+
+        Return dsRetVal
+
+    End Function
+
+#End Region
+
 End Class

@@ -640,4 +640,103 @@ ByVal dtAddressModifiedDatetime As Date _
 
 #End Region
 
+#Region "Delete"
+
+	''' <summary>
+	''' Deletes the address guidAddressID on a connection of its own. An id with no row deletes
+	''' nothing.
+	''' </summary>
+	Friend Shared Sub Delete(ByVal guidAddressID As System.Guid)
+
+		Dim strSQL As String
+
+		Try
+
+			strSQL = "DELETE FROM [xAddress] WHERE [AddressID] = @AddressID"
+
+			Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+
+				scConnection.Open()
+
+				Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+
+					scCommand.Parameters.Add("@AddressID", SqlDbType.UniqueIdentifier).Value = guidAddressID
+					scCommand.ExecuteNonQuery()
+
+				End Using
+
+				scConnection.Close()
+
+			End Using
+
+		Catch ex As Threading.ThreadAbortException
+			Throw
+
+		Catch ex As Exception
+			Throw New System.ApplicationException("clsxAddress.Delete: Error deleting record from table ""xAddress"": " & ex.Message, ex)
+
+		End Try
+
+	End Sub
+
+#End Region
+
+#Region "GetDataSet"
+
+	''' <summary>
+	''' Returns the addresses where every parameter equals its column (the name minus '@', e.g.
+	''' "@CompanyID"), with every column of xAddress. With no parameters every address is returned.
+	''' </summary>
+	Friend Shared Function GetDataSet(ByVal ParamArray aspParams() As SqlClient.SqlParameter) As DataSet
+
+		Dim strSQL As String
+		Dim dsRetVal As New DataSet
+
+		Try
+
+			Dim aList As New System.Collections.Generic.List(Of String)
+			For Each spParam As SqlClient.SqlParameter In aspParams
+				If Not spParam.ParameterName.StartsWith("@") Then
+					Throw New System.ApplicationException("Parameter name missing leading '@'. Parameter: " & spParam.ParameterName)
+				End If
+				aList.Add("[" & spParam.ParameterName.TrimStart("@"c) & "] = " & spParam.ParameterName)
+			Next
+
+			strSQL = "SELECT [AddressID], [CompanyID], [AddressTypeID], [AddressLine1], [AddressLine2], [SuburbID], [PostcodeID], [StateID], [CountryID]" & _
+			 ", [AddressCreatedDate], [AddressModifiedDatetime] FROM [xAddress]"
+			If aList.Count > 0 Then strSQL = strSQL & " WHERE " & Join(aList.ToArray, " AND ")
+
+			Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+
+				scConnection.Open()
+
+				Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+
+					scCommand.Parameters.AddRange(aspParams)
+
+					Using sdaAdapter As New SqlClient.SqlDataAdapter(scCommand)
+						sdaAdapter.Fill(dsRetVal, "xAddress")
+					End Using
+
+				End Using
+
+				scConnection.Close()
+
+			End Using
+
+		Catch ex As Threading.ThreadAbortException
+			Throw
+
+		Catch ex As Exception
+			Throw New System.ApplicationException("clsxAddress.GetDataSet: Error retrieving data from table ""xAddress"": " & ex.Message, ex)
+
+		End Try
+
+		Return dsRetVal
+
+	End Function
+
+#End Region
+
+
 End Class

@@ -393,4 +393,58 @@ Partial Friend NotInheritable Class clsxCompany
             Throw New ApplicationException("clsxCompany.Update: Error updating record in table ""xCompany"": " & exError.Message, exError)
         End Try
     End Sub
+    'GetDataSet method (version 1): Returns the xCompany rows where every parameter equals its column (the parameter name minus '@')
+    ''' <summary>
+    ''' Returns the companies matching every parameter, with every column of xCompany, in order of
+    ''' CompanyName. With no parameters every company is returned.
+    ''' </summary>
+    Friend Shared Function GetDataSet(ByVal ParamArray aspParams() As SqlClient.SqlParameter) As DataSet
+        Return GetDataSet(False, aspParams)
+    End Function
+    'GetDataSet method (version 2): As version 1, but with blnWildcard True a String value is compared with LIKE
+    ''' <summary>
+    ''' Same as GetDataSet(aspParams), except that with blnWildcard True a String value is compared
+    ''' with LIKE, so "@CompanyName" with "%ab%" finds every name containing "ab".
+    ''' </summary>
+    Friend Shared Function GetDataSet(ByVal blnWildcard As Boolean, ByVal ParamArray aspParams() As SqlClient.SqlParameter) As DataSet
+        Dim dsRetVal As New DataSet
+        Dim lstParameters As New List(Of String)
+        Try
+            For Each spParameter As SqlClient.SqlParameter In aspParams
+                If Not spParameter.ParameterName.StartsWith("@") Then _
+                    Throw New ApplicationException("Parameter name missing leading '@'. Parameter: " & spParameter.ParameterName)
+                If blnWildcard AndAlso TypeOf spParameter.Value Is String Then
+                    lstParameters.Add("[" & spParameter.ParameterName.TrimStart("@"c) & "] LIKE " & spParameter.ParameterName)
+                Else
+                    lstParameters.Add("[" & spParameter.ParameterName.TrimStart("@"c) & "] = " & spParameter.ParameterName)
+                End If
+            Next
+            Dim strSQL As String = "SELECT [CompanyID], [CompanyTypeID], [CompanyCode], [CompanyName], [CompanyABN], [CompanyPhone], [CompanyFax], [CompanyEmail], [CompanyWebsite], [CompanyNote], [CompanyIsActive], [CompanyCreatedDate], [CompanyModifiedDate] FROM [xCompany]"
+            If lstParameters.Count > 0 Then strSQL = strSQL & " WHERE " & String.Join(" AND ", lstParameters.ToArray)
+            strSQL = strSQL & " ORDER BY [CompanyName]"
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.AddRange(aspParams)
+                    Using sdaAdapter As New SqlClient.SqlDataAdapter(scCommand)
+                        sdaAdapter.Fill(dsRetVal, "xCompany")
+                    End Using
+                End Using
+                scConnection.Close()
+            End Using
+        Catch exThreadAbort As Threading.ThreadAbortException
+            Throw
+        Catch exError As Exception
+            Throw New ApplicationException("clsxCompany.GetDataSet: Error retrieving data from table ""xCompany"": " & exError.Message, exError)
+        End Try
+        Return dsRetVal
+    End Function
+    'GetRecord method: Returns the xCompany row with the specified ID
+    ''' <summary>
+    ''' Returns the company guidCompanyID as a DataSet whose first table is empty when there is no
+    ''' such company.
+    ''' </summary>
+    Friend Shared Function GetRecord(ByVal guidCompanyID As Guid) As DataSet
+        Return GetDataSet(New SqlClient.SqlParameter("@CompanyID", guidCompanyID))
+    End Function
 End Class

@@ -9,7 +9,7 @@ Partial Friend NotInheritable Class clsxContact
     ''' and arrives wrapped. The caller owns scConnection, which must be open. stTransaction may be
     ''' Nothing only when no transaction is pending on that connection.
     ''' </summary>
-    Friend Shared Sub Insert(ByVal scConnection As SqlConnection, ByVal stTransaction As SqlTransaction, ByVal guidContactID As Guid, ByVal guidCompanyID As Guid, ByVal guidDepartmentID As Nullable(Of Guid), ByVal guidPositionID As Nullable(Of Guid), ByVal strContactCode As String, ByVal guidSalutationID As Nullable(Of Guid), ByVal strContactFirstName As String, ByVal strContactInitials As String, ByVal strContactLastName As String, ByVal strContactPhone As String, ByVal strContactMobile As String, ByVal strContactFax As String, ByVal strContactEmail As String, ByVal strContactNote As String, ByVal abytContactPicture() As Byte, ByVal guidAddressID As Nullable(Of Guid), ByVal blnContactIsActive As Boolean)
+    Friend Overloads Shared Sub Insert(ByVal scConnection As SqlConnection, ByVal stTransaction As SqlTransaction, ByVal guidContactID As Guid, ByVal guidCompanyID As Guid, ByVal guidDepartmentID As Nullable(Of Guid), ByVal guidPositionID As Nullable(Of Guid), ByVal strContactCode As String, ByVal guidSalutationID As Nullable(Of Guid), ByVal strContactFirstName As String, ByVal strContactInitials As String, ByVal strContactLastName As String, ByVal strContactPhone As String, ByVal strContactMobile As String, ByVal strContactFax As String, ByVal strContactEmail As String, ByVal strContactNote As String, ByVal abytContactPicture() As Byte, ByVal guidAddressID As Nullable(Of Guid), ByVal blnContactIsActive As Boolean)
 
         Try
             Dim strSQL As String = "INSERT INTO [xContact] " & _
@@ -459,6 +459,229 @@ Partial Friend NotInheritable Class clsxContact
         End Try
 
         Return drContacts
+    End Function
+
+    ''' <summary>
+    ''' Returns the contacts where every parameter equals its column (the name minus '@', e.g.
+    ''' "@CompanyID"), with every column of xContact, by last and first name. With no parameters
+    ''' every contact is returned.
+    ''' </summary>
+    Friend Shared Function GetDataSet(ByVal ParamArray aspParams() As SqlParameter) As DataSet
+        Dim dsContacts As New DataSet
+
+        Try
+            Dim aList As New List(Of String)
+            For Each spParam As SqlParameter In aspParams
+                If Not spParam.ParameterName.StartsWith("@") Then
+                    Throw New ApplicationException("Parameter name missing leading '@'. Parameter: " & spParam.ParameterName)
+                End If
+                aList.Add("[" & spParam.ParameterName.TrimStart("@"c) & "] = " & spParam.ParameterName)
+            Next
+
+            Dim strSQL As String = "SELECT " & _
+                "[ContactID], [CompanyID], [DepartmentID], [PositionID], " & _
+                "[ContactCode], [SalutationID], [ContactFirstName], " & _
+                "[ContactInitials], [ContactLastName], [ContactPhone], " & _
+                "[ContactMobile], [ContactFax], [ContactEmail], " & _
+                "[ContactNote], [ContactPicture], [AddressID], " & _
+                "[ContactIsActive] " & _
+                "FROM [xContact]"
+            If aList.Count > 0 Then strSQL = strSQL & " WHERE " & Join(aList.ToArray, " AND ")
+            strSQL = strSQL & " ORDER BY [ContactLastName], [ContactFirstName]"
+
+            Using scConnection As New SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.AddRange(aspParams)
+                    Using sdaAdapter As New SqlDataAdapter(scCommand)
+                        sdaAdapter.Fill(dsContacts, "xContact")
+                    End Using
+                End Using
+                scConnection.Close()
+            End Using
+
+        Catch ex As System.Threading.ThreadAbortException
+            Throw
+        Catch ex As System.Exception
+            Throw New System.ApplicationException("clsxContact.GetDataSet: Error retrieving data from table ""xContact"": " & ex.Message, ex)
+        End Try
+
+        Return dsContacts
+    End Function
+
+    ''' <summary>
+    ''' Returns the contacts of the company guidCompanyID whose "Last, First" name contains strName
+    ''' and whose active flag equals blnContactIsActive, with every column of xContact.
+    ''' </summary>
+    Friend Shared Function GetDataSet(ByVal guidCompanyID As Guid, ByVal strName As String, ByVal blnContactIsActive As Boolean) As DataSet
+        Dim dsContacts As New DataSet
+
+        Try
+            Dim strSQL As String = "SELECT " & _
+                "[ContactID], [CompanyID], [DepartmentID], [PositionID], " & _
+                "[ContactCode], [SalutationID], [ContactFirstName], " & _
+                "[ContactInitials], [ContactLastName], [ContactPhone], " & _
+                "[ContactMobile], [ContactFax], [ContactEmail], " & _
+                "[ContactNote], [ContactPicture], [AddressID], " & _
+                "[ContactIsActive] " & _
+                "FROM [xContact] " & _
+                "WHERE [CompanyID] = @CompanyID AND [ContactIsActive] = @ContactIsActive " & _
+                "AND [ContactLastName] + ', ' + [ContactFirstName] LIKE @Name " & _
+                "ORDER BY [ContactLastName], [ContactFirstName]"
+
+            Using scConnection As New SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.Add("@CompanyID", SqlDbType.UniqueIdentifier).Value = guidCompanyID
+                    scCommand.Parameters.Add("@ContactIsActive", SqlDbType.Bit).Value = blnContactIsActive
+                    ' An empty name gives "%%", which matches every contact.
+                    scCommand.Parameters.Add("@Name", SqlDbType.VarChar).Value = "%" & strName & "%"
+                    Using sdaAdapter As New SqlDataAdapter(scCommand)
+                        sdaAdapter.Fill(dsContacts, "xContact")
+                    End Using
+                End Using
+                scConnection.Close()
+            End Using
+
+        Catch ex As System.Threading.ThreadAbortException
+            Throw
+        Catch ex As System.Exception
+            Throw New System.ApplicationException("clsxContact.GetDataSet: Error retrieving data from table ""xContact"": " & ex.Message, ex)
+        End Try
+
+        Return dsContacts
+    End Function
+
+    ''' <summary>
+    ''' Returns ContactID and Name ("Last, First") of the contacts whose active flag equals
+    ''' blnContactIsActive, by name, for the contact lists.
+    ''' </summary>
+    Friend Shared Function GetDataSet(ByVal blnContactIsActive As Boolean) As DataSet
+        Dim dsContacts As New DataSet
+
+        Try
+            Dim strSQL As String = "SELECT [ContactID], [ContactLastName] + ', ' + [ContactFirstName] AS [Name] " & _
+                "FROM [xContact] WHERE [ContactIsActive] = @ContactIsActive " & _
+                "ORDER BY [ContactLastName], [ContactFirstName]"
+
+            Using scConnection As New SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.Add("@ContactIsActive", SqlDbType.Bit).Value = blnContactIsActive
+                    Using sdaAdapter As New SqlDataAdapter(scCommand)
+                        sdaAdapter.Fill(dsContacts, "xContact")
+                    End Using
+                End Using
+                scConnection.Close()
+            End Using
+
+        Catch ex As System.Threading.ThreadAbortException
+            Throw
+        Catch ex As System.Exception
+            Throw New System.ApplicationException("clsxContact.GetDataSet: Error retrieving data from table ""xContact"": " & ex.Message, ex)
+        End Try
+
+        Return dsContacts
+    End Function
+
+    ''' <summary>
+    ''' Returns the ContactID of every contact that has at least one active transaction, that is
+    ''' every contact the reconcile has work for.
+    ''' </summary>
+    Friend Shared Function GetDatasetReconcile() As DataSet
+        Dim dsContacts As New DataSet
+
+        Try
+            Dim strSQL As String = "SELECT [ContactID] FROM [xContact] " & _
+                "WHERE [ContactID] IN (SELECT [ContactID] FROM [tTransactions] WHERE [TransactionIsActive] = 1)"
+
+            Using scConnection As New SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlCommand(strSQL, scConnection)
+                    Using sdaAdapter As New SqlDataAdapter(scCommand)
+                        sdaAdapter.Fill(dsContacts, "xContact")
+                    End Using
+                End Using
+                scConnection.Close()
+            End Using
+
+        Catch ex As System.Threading.ThreadAbortException
+            Throw
+        Catch ex As System.Exception
+            Throw New System.ApplicationException("clsxContact.GetDatasetReconcile: Error retrieving data from table ""xContact"": " & ex.Message, ex)
+        End Try
+
+        Return dsContacts
+    End Function
+
+    ''' <summary>
+    ''' Returns the ContactID of the active contact whose ContactCode is strContactCode (the code
+    ''' typed on the kiosk keypad), or Guid.Empty when there is none.
+    ''' </summary>
+    Friend Shared Function GetIDLogonCode(ByVal strContactCode As String) As Guid
+        Dim guidContactID As Guid = Guid.Empty
+
+        Try
+            Dim strSQL As String = "SELECT TOP (1) [ContactID] FROM [xContact] " & _
+                "WHERE [ContactCode] = @ContactCode AND [ContactIsActive] = 1"
+
+            Using scConnection As New SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.Add("@ContactCode", SqlDbType.VarChar).Value = strContactCode
+                    Dim objValue As Object = scCommand.ExecuteScalar()
+                    If objValue IsNot Nothing AndAlso objValue IsNot DBNull.Value Then
+                        guidContactID = CType(objValue, Guid)
+                    End If
+                End Using
+                scConnection.Close()
+            End Using
+
+        Catch ex As System.Threading.ThreadAbortException
+            Throw
+        Catch ex As System.Exception
+            Throw New System.ApplicationException("clsxContact.GetIDLogonCode: Error retrieving data from table ""xContact"": " & ex.Message, ex)
+        End Try
+
+        Return guidContactID
+    End Function
+
+    ''' <summary>
+    ''' Returns the contact's name as "Last, First", or "" when there is no such contact.
+    ''' </summary>
+    Friend Shared Function GetName(ByVal guidContactID As Guid) As String
+        Dim strName As String = ""
+
+        Try
+            Dim strSQL As String = "SELECT [ContactLastName] + ', ' + [ContactFirstName] FROM [xContact] WHERE [ContactID] = @ContactID"
+
+            Using scConnection As New SqlConnection(g_strConnectionString)
+                scConnection.Open()
+                Using scCommand As New SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.Add("@ContactID", SqlDbType.UniqueIdentifier).Value = guidContactID
+                    Dim objValue As Object = scCommand.ExecuteScalar()
+                    If objValue IsNot Nothing AndAlso objValue IsNot DBNull.Value Then
+                        strName = CStr(objValue)
+                    End If
+                End Using
+                scConnection.Close()
+            End Using
+
+        Catch ex As System.Threading.ThreadAbortException
+            Throw
+        Catch ex As System.Exception
+            Throw New System.ApplicationException("clsxContact.GetName: Error retrieving data from table ""xContact"": " & ex.Message, ex)
+        End Try
+
+        Return strName
+    End Function
+
+    ''' <summary>
+    ''' Returns the contact guidContactID as a DataSet whose first table is empty when there is no
+    ''' such contact.
+    ''' </summary>
+    Friend Shared Function GetRecord(ByVal guidContactID As Guid) As DataSet
+        Return GetDataSet(New SqlParameter("@ContactID", guidContactID))
     End Function
 
 #End Region

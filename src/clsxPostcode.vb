@@ -169,4 +169,113 @@ Partial Friend NotInheritable Class clsxPostcode
             End Get
         End Property
     End Class
+
+    ''' <summary>
+    ''' Returns every row of xPostcode (PostcodeID, PostcodeNumber) in order of PostcodeNumber.
+    ''' </summary>
+    Friend Shared Function GetDataSet() As DataSet
+        Dim dsRetVal As New DataSet
+        Try
+            Dim strSQL As String = "SELECT [PostcodeID], [PostcodeNumber] FROM [xPostcode] ORDER BY [PostcodeNumber]"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+
+                scConnection.Open()
+
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+                    Using sdaAdapter As New SqlClient.SqlDataAdapter(scCommand)
+                        sdaAdapter.Fill(dsRetVal, "xPostcode")
+                    End Using
+                End Using
+
+                scConnection.Close()
+
+            End Using
+
+        Catch exThreadAbort As System.Threading.ThreadAbortException
+
+            Throw
+
+        Catch exError As Exception
+
+            Throw New ApplicationException("clsxPostcode.GetDataSet: Error retrieving data from table ""xPostcode"": " & exError.Message, exError)
+
+        End Try
+
+        Return dsRetVal
+    End Function
+
+    ''' <summary>
+    ''' Returns the PostcodeID of the row whose PostcodeNumber equals strPostcodeNumber, or Guid.Empty when there is none.
+    ''' </summary>
+    Friend Shared Function GetID(ByVal strPostcodeNumber As String) As Guid
+        Dim guidRetVal As Guid = Guid.Empty
+        Try
+            Dim strSQL As String = "SELECT TOP (1) [PostcodeID] FROM [xPostcode] WHERE [PostcodeNumber] = @PostcodeNumber"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+
+                scConnection.Open()
+
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.Add("@PostcodeNumber", SqlDbType.NVarChar).Value = strPostcodeNumber
+
+                    Dim objValue As Object = scCommand.ExecuteScalar()
+                    If objValue IsNot Nothing AndAlso objValue IsNot DBNull.Value Then
+                        guidRetVal = CType(objValue, Guid)
+                    End If
+                End Using
+
+                scConnection.Close()
+
+            End Using
+
+        Catch exThreadAbort As System.Threading.ThreadAbortException
+
+            Throw
+
+        Catch exError As Exception
+
+            Throw New ApplicationException("clsxPostcode.GetID: Error retrieving data from table ""xPostcode"": " & exError.Message, exError)
+
+        End Try
+
+        Return guidRetVal
+    End Function
+
+    ''' <summary>
+    ''' Inserts one row with PostcodeNumber = strPostcodeNumber on its own connection and returns the new PostcodeID.
+    ''' </summary>
+    Friend Shared Function Insert(ByVal strPostcodeNumber As String) As Guid
+        Dim guidPostcodeID As Guid = Guid.NewGuid()
+        Try
+            Dim strSQL As String = "INSERT INTO [xPostcode] ([PostcodeID], [PostcodeNumber]) VALUES (@PostcodeID, @PostcodeNumber)"
+
+            Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
+
+                scConnection.Open()
+
+                Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.Add("@PostcodeID", SqlDbType.UniqueIdentifier).Value = guidPostcodeID
+                    scCommand.Parameters.Add("@PostcodeNumber", SqlDbType.NVarChar).Value = strPostcodeNumber
+
+                    scCommand.ExecuteNonQuery()
+                End Using
+
+                scConnection.Close()
+
+            End Using
+
+        Catch exThreadAbort As System.Threading.ThreadAbortException
+
+            Throw
+
+        Catch exError As Exception
+
+            Throw New ApplicationException("clsxPostcode.Insert: Error inserting record to table ""xPostcode"": " & exError.Message, exError)
+
+        End Try
+
+        Return guidPostcodeID
+    End Function
 End Class

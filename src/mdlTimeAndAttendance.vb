@@ -419,9 +419,8 @@ Module mdlTimeAndAttendance
 
         For intOne = 0 To dsTransactions.Tables(0).Rows.Count - 1
 
-            ' This is reset on every row, so the result reflects only the last row seen. A
-            ' completed cycle leaves through Exit For with False, which forces a fresh pass.
-            blnRetVal = False
+            ' Only a completed cycle sets False, just before Exit For, which forces a fresh pass.
+            ' Rows that change nothing (an open shift, a break) leave True, so the caller stops.
 
             ' The earliest row must be a Start Shift. Any other type reaches the final Else, where
             ' it is logged and deactivated and the scan restarts.
@@ -473,6 +472,7 @@ Module mdlTimeAndAttendance
 
                         ProcessOneCycle(guidContactID, dtmStartShift, dtmEndShift)
 
+                        blnRetVal = False
                         Exit For
 
                     Else
@@ -932,7 +932,7 @@ Module mdlTimeAndAttendance
         Dim dtmStartShift As Date
         Dim guidNull As Guid
         Dim guidPaymentTypeID As Guid
-        Dim guidStartShiftID As Guid
+        Dim guidStartShiftID As Guid = clstTransactionType.GetID("Start Shift")
         Dim strDay As String
         Dim strSelectStatement As String
         Dim objSelectCommand As SqlCommand

@@ -1,8 +1,10 @@
 Public Class StartUpTests
+    Inherits TestDatabase
 
     <Fact>
     Public Sub ConnectToDatabaseFailsForAMissingDatabase()
-        Assert.False(ConnectToDatabase("Data Source=/nonexistent;Initial Catalog=Missing"))
+        Assert.True(ConnectToDatabase(g_strConnectionString))
+        Assert.False(ConnectToDatabase("Data Source=" & DatabaseFolder & ";Initial Catalog=Missing"))
     End Sub
 
 End Class
