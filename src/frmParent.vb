@@ -185,7 +185,7 @@ Public Class frmParent
         TimeSheetReconcile()
 
         frm = New frmSummaryView(Me)
-        frm.MdiParent = Me
+        frm.TopLevel = False
         ' Children sit in Panel2 so they appear beside the menu in Panel1.
         frm.Parent = Me.SplitContainer1.Panel2
         m_ChildFormNumber += 1
@@ -204,62 +204,62 @@ Public Class frmParent
         Select Case e.Item.Key
             Case "Summary"
                 frm = New frmSummaryView(Me)
-                frm.MdiParent = Me
+                frm.TopLevel = False
                 frm.Parent = Me.SplitContainer1.Panel2
                 m_ChildFormNumber += 1
                 frm.Show()
             Case "Daily"
                 frm = New frmTimeSheetDaily(Me)
-                frm.MdiParent = Me
+                frm.TopLevel = False
                 frm.Parent = Me.SplitContainer1.Panel2
                 m_ChildFormNumber += 1
                 frm.Show()
             Case "Weekly"
                 frm = New frmTimeSheetWeekly(Me)
-                frm.MdiParent = Me
+                frm.TopLevel = False
                 frm.Parent = Me.SplitContainer1.Panel2
                 m_ChildFormNumber += 1
                 frm.Show()
             Case "Payment"
                 frm = New frmPaymentType(Me)
-                frm.MdiParent = Me
+                frm.TopLevel = False
                 frm.Parent = Me.SplitContainer1.Panel2
                 m_ChildFormNumber += 1
                 frm.Show()
             Case "Company"
                 frm = New frmCompanyParent(Me)
-                frm.MdiParent = Me
+                frm.TopLevel = False
                 frm.Parent = Me.SplitContainer1.Panel2
                 m_ChildFormNumber += 1
                 frm.Show()
 
             Case "Users"
                 frm = New frmUsersView(Me)
-                frm.MdiParent = Me
+                frm.TopLevel = False
                 frm.Parent = Me.SplitContainer1.Panel2
                 m_ChildFormNumber += 1
                 frm.Show()
             Case "Holiday"
                 frm = New frmHolidayView(Me)
-                frm.MdiParent = Me
+                frm.TopLevel = False
                 frm.Parent = Me.SplitContainer1.Panel2
                 m_ChildFormNumber += 1
                 frm.Show()
             Case "Message"
                 frm = New frmMessagesView(Me)
-                frm.MdiParent = Me
+                frm.TopLevel = False
                 frm.Parent = Me.SplitContainer1.Panel2
                 m_ChildFormNumber += 1
                 frm.Show()
             Case "MainMenuSetup"
                 frm = New frmConfigurationMenu(Me)
-                frm.MdiParent = Me
+                frm.TopLevel = False
                 frm.Parent = Me.SplitContainer1.Panel2
                 m_ChildFormNumber += 1
                 frm.Show()
             Case "PermissionSetup"
                 frm = New frmPermissionSetup(Me)
-                frm.MdiParent = Me
+                frm.TopLevel = False
                 frm.Parent = Me.SplitContainer1.Panel2
                 m_ChildFormNumber += 1
                 frm.Show()
@@ -292,7 +292,7 @@ Public Class frmParent
             Next
 
             frm = New frmReconcileError(Me)
-            frm.MdiParent = Me
+            frm.TopLevel = False
             frm.Parent = Me.SplitContainer1.Panel2
             m_ChildFormNumber += 1
             frm.Show()

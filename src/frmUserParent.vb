@@ -306,7 +306,7 @@ Public Class frmUserParent
             Case FormType.Key_Board
 
                 m_frm = New frmNumericKeyBoard
-                m_frm.MdiParent = Me
+                m_frm.TopLevel = False
                 ' With no saved position, the form goes 30% across and 60% down
                 ' SplitContainer1.Panel1, and that point is saved. A 1004 by 67 panel gives 301,
                 ' 40.
@@ -341,7 +341,7 @@ Public Class frmUserParent
             Case FormType.Select_Action
 
                 m_frm = New frmActionSelect
-                m_frm.MdiParent = Me
+                m_frm.TopLevel = False
                 If ClsAppConfigSettings.ReadSetting("frmActionSelect_X") = Nothing Then
 
                     If g_intActionSelect_X = 0 Then
@@ -370,7 +370,7 @@ Public Class frmUserParent
             Case FormType.Select_Reason
 
                 m_frm = New frmLeaveReasonSelect
-                m_frm.MdiParent = Me
+                m_frm.TopLevel = False
                 If ClsAppConfigSettings.ReadSetting("frmLeaveReasonSelect_X") = Nothing Then
 
                     If g_intLeaveReasonSelect_X = 0 Then

@@ -41,6 +41,23 @@ Module mdlStartUp
 #Region "Functions"
 
     ''' <summary>
+    ''' Checks the connection, then opens the kiosk when the Mode setting is User Time, else the
+    ''' main window after a log-on.
+    ''' </summary>
+    Public Sub Main()
+        Application.EnableVisualStyles()
+        g_strApplicationFolderName = Application.ProductName
+
+        If Not CheckFirstTimeRun(False) Then Exit Sub
+
+        If clsAppConfigSettings.ReadSetting("Mode") = "User Time" Then
+            Application.Run(New frmUserParent)
+        ElseIf New frmLogOn().ShowDialog() = DialogResult.OK Then
+            Application.Run(New frmParent)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' True when a connection with the string opens.
     ''' </summary>
     Public Function ConnectToDatabase(ByVal strConnectionString As String) As Boolean
