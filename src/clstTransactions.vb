@@ -285,8 +285,9 @@ Partial Friend NotInheritable Class clstTransactions
     End Function
 
     ''' <summary>
-    ''' Gives the time and the type description of the contact's latest transaction. With no
-    ''' transaction both ByRef arguments are left as they were passed.
+    ''' Gives the time and the type description of the contact's latest transaction, the last one
+    ''' entered when several share that time. With no transaction both ByRef arguments are left as
+    ''' they were passed.
     ''' </summary>
     Friend Shared Sub GetLastAction(ByVal guidContactID As Guid, ByRef dtLastAction As Date, ByRef strLastAction As String)
         Try
@@ -294,7 +295,7 @@ Partial Friend NotInheritable Class clstTransactions
                                    " FROM [tTransactions] INNER JOIN [tTransactionType]" & _
                                    " ON [tTransactions].[TransactionTypeID] = [tTransactionType].[TransactionTypeID]" & _
                                    " WHERE [tTransactions].[ContactID] = @ContactID" & _
-                                   " ORDER BY [tTransactions].[TransactionDateTime] DESC"
+                                   " ORDER BY [tTransactions].[TransactionDateTime] DESC, [tTransactions].[TransactionCreatedDate] DESC"
 
             Using scConnection As New SqlClient.SqlConnection(g_strConnectionString)
 

@@ -27,6 +27,7 @@ Partial Class frmActionSelect
         Me.btnCancel = New System.Windows.Forms.Button()
         Me.btnEndShift = New System.Windows.Forms.Button()
         Me.btnStartBreak = New System.Windows.Forms.Button()
+        Me.btnSelectJob = New System.Windows.Forms.Button()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
         Me.GroupBox4 = New System.Windows.Forms.GroupBox()
@@ -58,9 +59,9 @@ Partial Class frmActionSelect
         'btnCancel
         '
         Me.btnCancel.Font = New System.Drawing.Font("Microsoft Sans Serif", 21.75!, System.Drawing.FontStyle.Bold)
-        Me.btnCancel.Location = New System.Drawing.Point(11, 28)
+        Me.btnCancel.Location = New System.Drawing.Point(167, 28)
         Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Size = New System.Drawing.Size(306, 100)
+        Me.btnCancel.Size = New System.Drawing.Size(150, 100)
         Me.btnCancel.TabIndex = 11
         Me.btnCancel.Text = "Cancel"
         Me.btnCancel.UseVisualStyleBackColor = False
@@ -84,6 +85,16 @@ Partial Class frmActionSelect
         Me.btnStartBreak.TabIndex = 12
         Me.btnStartBreak.Text = "Start Break"
         Me.btnStartBreak.UseVisualStyleBackColor = True
+        '
+        'btnSelectJob
+        '
+        Me.btnSelectJob.Font = New System.Drawing.Font("Microsoft Sans Serif", 21.75!, System.Drawing.FontStyle.Bold)
+        Me.btnSelectJob.Location = New System.Drawing.Point(6, 28)
+        Me.btnSelectJob.Name = "btnSelectJob"
+        Me.btnSelectJob.Size = New System.Drawing.Size(150, 100)
+        Me.btnSelectJob.TabIndex = 10
+        Me.btnSelectJob.Text = "Select Job"
+        Me.btnSelectJob.UseVisualStyleBackColor = True
         '
         'GroupBox2
         '
@@ -111,6 +122,7 @@ Partial Class frmActionSelect
         '
         'GroupBox4
         '
+        Me.GroupBox4.Controls.Add(Me.btnSelectJob)
         Me.GroupBox4.Controls.Add(Me.btnCancel)
         Me.GroupBox4.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GroupBox4.Location = New System.Drawing.Point(12, 322)
@@ -145,6 +157,7 @@ Partial Class frmActionSelect
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnEndShift As System.Windows.Forms.Button
     Friend WithEvents btnStartBreak As System.Windows.Forms.Button
+    Friend WithEvents btnSelectJob As System.Windows.Forms.Button
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox

@@ -11,7 +11,7 @@ Public Class frmActionSelect
 
     End Sub
 
-    Private Sub btnSelectJob_Click(sender As Object, e As EventArgs)
+    Private Sub btnSelectJob_Click(sender As Object, e As EventArgs) Handles btnSelectJob.Click
 
         g_strKeyBoardResult = "Select Job"
         Me.Close()

@@ -84,6 +84,7 @@ Partial Class frmCompanyAddEdit
         xAddressCreatedDate.Header.VisiblePosition = 9
         xAddressModifiedDatetime.Header.VisiblePosition = 10
         xAddress.Columns.AddRange(New Object() {xAddressID, xCompanyID, xAddressTypeID, xAddressLine1, xAddressLine2, xSuburbID, xPostcodeID, xStateID, xCountryID, xAddressCreatedDate, xAddressModifiedDatetime})
+        xAddress.RowEditTemplate = Me.dgEditAddress
         Me.dgAddress.DisplayLayout.BandsSerializer.Add(xAddress)
         Me.dgAddress.DisplayLayout.BorderStyle = Infragistics.Win.UIElementBorderStyle.Solid
         Me.dgAddress.DisplayLayout.CaptionVisible = Infragistics.Win.DefaultableBoolean.[False]

@@ -106,12 +106,13 @@ Partial Public Class frmCompanyAddEdit
             strCompanyNote = txtCompanyNote.Text
             dblIsActive = chkIsActive.Checked
             ' Guid.Empty means the company has not been stored yet. An insert stamps both dates
-            ' with Now, and an update sends the created date read in PopulateForm so it is
-            ' preserved.
+            ' with Now and keeps the new ID and created date, so a later Save updates that company;
+            ' an update sends the created date read in PopulateForm so it is preserved.
             If guidCompanyID = guidEmpty Then
-                clsxCompany.Insert(guidCompanyTypeID, strCompanyCode, strCompanyName, _
+                m_dtCompanyCreatedDate = Now()
+                m_guidCompanyID = clsxCompany.Insert(guidCompanyTypeID, strCompanyCode, strCompanyName, _
                                  strCompanyABN, strCompanyPhone, strCompanyFax, strCompanyEmail, _
-                                  strCompanyWebSite, strCompanyNote, dblIsActive, Now(), Now())
+                                  strCompanyWebSite, strCompanyNote, dblIsActive, m_dtCompanyCreatedDate, Now())
                 ToolStripStatusLabel2.ForeColor = Color.Blue
                 ToolStripStatusLabel2.Text = "   Successfully Saved..."
             Else

@@ -127,7 +127,7 @@ Public Class frmCompanyParent
         Dim ds As New DataSet
         Try
             Dim dsCompany As DataSet
-            dsCompany = clsxCompany.GetDataSet(strCompanyName, New SqlClient.SqlParameter("@CompanyTypeID", guidCompanyTypeID), _
+            dsCompany = clsxCompany.GetDataSet(True, New SqlClient.SqlParameter("@CompanyTypeID", guidCompanyTypeID), _
                                                          New SqlClient.SqlParameter("@CompanyIsActive", blnIsActive), _
                                                          New SqlClient.SqlParameter("@CompanyName", "%" & strCompanyName & "%"))
             ' Contacts are fetched for this single CompanyID, the first company row, and not for

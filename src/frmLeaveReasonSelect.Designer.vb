@@ -69,7 +69,7 @@ Partial Class frmLeaveReasonSelect
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(330, 356)
+        Me.ClientSize = New System.Drawing.Size(330, 378)
         Me.ControlBox = False
         Me.Controls.Add(Me.btnAnnualLeave)
         Me.Controls.Add(Me.btnSickLeave)

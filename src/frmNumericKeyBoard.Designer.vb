@@ -168,7 +168,7 @@ Partial Class frmNumericKeyBoard
         Me.AcceptButton = Me.btnEnter
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(276, 408)
+        Me.ClientSize = New System.Drawing.Size(276, 430)
         Me.ControlBox = False
         Me.Controls.Add(Me.txtCode)
         Me.Controls.Add(Me.btn7)

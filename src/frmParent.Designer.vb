@@ -40,6 +40,7 @@ Partial Class frmParent
         Me.ConvertToUserScreenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.MYOBConfigurationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.DatabaseConnectionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ImportFromOldSystemToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AboutToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
         Me.StatusStrip1.SuspendLayout()
@@ -156,7 +157,7 @@ Partial Class frmParent
         '
         'ToolToolStripMenuItem
         '
-        Me.ToolToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ReconcileToolStripMenuItem, Me.ConvertToUserScreenToolStripMenuItem, Me.MYOBConfigurationToolStripMenuItem, Me.DatabaseConnectionToolStripMenuItem})
+        Me.ToolToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ReconcileToolStripMenuItem, Me.ConvertToUserScreenToolStripMenuItem, Me.MYOBConfigurationToolStripMenuItem, Me.DatabaseConnectionToolStripMenuItem, Me.ImportFromOldSystemToolStripMenuItem})
         Me.ToolToolStripMenuItem.Name = "ToolToolStripMenuItem"
         Me.ToolToolStripMenuItem.Size = New System.Drawing.Size(48, 20)
         Me.ToolToolStripMenuItem.Text = "&Tool"
@@ -184,6 +185,12 @@ Partial Class frmParent
         Me.DatabaseConnectionToolStripMenuItem.Name = "DatabaseConnectionToolStripMenuItem"
         Me.DatabaseConnectionToolStripMenuItem.Size = New System.Drawing.Size(220, 22)
         Me.DatabaseConnectionToolStripMenuItem.Text = "&Database Connection"
+        '
+        'ImportFromOldSystemToolStripMenuItem
+        '
+        Me.ImportFromOldSystemToolStripMenuItem.Name = "ImportFromOldSystemToolStripMenuItem"
+        Me.ImportFromOldSystemToolStripMenuItem.Size = New System.Drawing.Size(220, 22)
+        Me.ImportFromOldSystemToolStripMenuItem.Text = "&Import From Old System"
         '
         'AboutToolStripMenuItem
         '
@@ -244,4 +251,5 @@ Partial Class frmParent
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DatabaseConnectionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportFromOldSystemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -322,4 +322,9 @@ Public Class frmParent
             'do nothing
         End Try
     End Sub
+
+    Private Sub ImportFromOldSystemToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ImportFromOldSystemToolStripMenuItem.Click
+        Dim frm As New frmImportFromOldSystem
+        frm.ShowDialog()
+    End Sub
 End Class

@@ -536,6 +536,8 @@ Public Class frmTimeSheetEdit
 
         Catch ex As Exception
             MessageBox.Show("Error - transaction sequence is not correct. Please check your data input.", "Error- sequence incorrect", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+            ' btnOk's DialogResult would close the dialog as OK; it stays open on the highlighted row.
+            Me.DialogResult = DialogResult.None
             Call Populatedg(m_dtStartShift, m_dtEndShift)
         End Try
 

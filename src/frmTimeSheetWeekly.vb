@@ -5,8 +5,9 @@ Public Class frmTimeSheetWeekly
     ''' </summary>
     Private WithEvents m_frmParent As New Windows.Forms.Form
     Public Sub New(ByVal frm As Windows.Forms.Form)
-        InitializeComponent()
+        ' Set first: the designer's ClientSize raises Resize, which sizes the splitter from this form.
         m_frmParent = frm
+        InitializeComponent()
     End Sub
     ''' <summary>
     ''' The splitter distance is decided once per session and kept in

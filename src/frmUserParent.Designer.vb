@@ -95,7 +95,7 @@ Partial Class frmUserParent
         Me.lblStatus.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblStatus.Location = New System.Drawing.Point(0, 0)
         Me.lblStatus.Name = "lblStatus"
-        Me.lblStatus.Size = New System.Drawing.Size(752, 23)
+        Me.lblStatus.Size = New System.Drawing.Size(752, 28)
         Me.lblStatus.TabIndex = 1
         '
         'lblClock
@@ -129,7 +129,7 @@ Partial Class frmUserParent
         Me.Controls.Add(Me.SplitContainer1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.IsMdiContainer = True
+        Me.IsMdiContainer = False
         Me.KeyPreview = True
         Me.Name = "frmUserParent"
         Me.Text = "Form1"

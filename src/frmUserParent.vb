@@ -11,7 +11,7 @@ Public Class frmUserParent
     End Enum
 
     ''' <summary>
-    ''' Shared by Shift and Break to mark the start or end of each.
+    ''' Shared by Shift, Break and Job to mark the start or end of each.
     ''' </summary>
     Private Enum m_action
         _Start
@@ -395,6 +395,18 @@ Public Class frmUserParent
                 AddHandler m_frm.FormClosed, AddressOf ChildFormClosed
                 m_frm.Show()
 
+            Case FormType.Job_Action
+
+                ' Opens where the action select it replaces was closed, not centred on the screen.
+                m_frm = New frmJobActionSelect
+                m_frm.TopLevel = False
+                m_frm.StartPosition = FormStartPosition.Manual
+                m_frm.Location = New Point(g_intActionSelect_X, g_intActionSelect_Y)
+                m_frm.Parent = SplitContainer2.Panel1
+                m_ChildFormNumber += 1
+                AddHandler m_frm.FormClosed, AddressOf ChildFormClosed
+                m_frm.Show()
+
         End Select
 
     End Sub
@@ -409,6 +421,9 @@ Public Class frmUserParent
 
         RemoveHandler m_frm.FormClosed, AddressOf ChildFormClosed
         FormAction()
+        ' After Application.Exit this form is disposed and nothing more is shown; under Mono,
+        ' DoEvents would also swallow the quit message and keep the program running.
+        If Me.IsDisposed Then Exit Sub
         ' DoEvents lets lblStatus repaint before the one-second pause, so the user sees the result
         ' before the next form appears.
         Application.DoEvents()
@@ -432,7 +447,7 @@ Public Class frmUserParent
 
         ' Formatting to minutes and parsing back drops the seconds, so 14:37:52 is recorded as
         ' 14:37.
-        dtDate = CDate(Format(Now(), "dd/MM/yyyy HH:mm"))
+        dtDate = CDate(Format(Now(), "yyyy-MM-dd HH:mm"))
 
         ' The keypad is the default next form; only the short-day path below changes it.
         m_Form = FormType.Key_Board
@@ -489,7 +504,7 @@ Public Class frmUserParent
     Private Sub Break(ByVal acBreak As m_action)
 
         Dim guidTransactionType As System.Guid
-        Dim dtDate As Date = CDate(Format(Now(), "dd/MM/yyyy HH:mm"))
+        Dim dtDate As Date = CDate(Format(Now(), "yyyy-MM-dd HH:mm"))
 
         m_Form = FormType.Key_Board
 
@@ -507,6 +522,30 @@ Public Class frmUserParent
         End Select
 
         ' One insert covers both cases, and the break transaction carries no absent type.
+        clstTransactions.Insert(dtDate, guidTransactionType, True, Now(), "", False, g_guidContactID, Nothing, False)
+
+    End Sub
+
+    ''' <summary>
+    ''' Records a job start or end for g_guidContactID, as Break does for a break.
+    ''' </summary>
+    Private Sub Job(ByVal acJob As m_action)
+
+        Dim guidTransactionType As System.Guid
+        Dim dtDate As Date = CDate(Format(Now(), "yyyy-MM-dd HH:mm"))
+
+        Select Case acJob
+
+            Case m_action._Start
+                guidTransactionType = clstTransactionType.GetID("Start Job")
+                lblStatus.Text = clsxContact.GetName(g_guidContactID) & " - Start Job - " & dtDate
+
+            Case m_action._End
+                guidTransactionType = clstTransactionType.GetID("End Job")
+                lblStatus.Text = clsxContact.GetName(g_guidContactID) & " - End Job - " & dtDate
+
+        End Select
+
         clstTransactions.Insert(dtDate, guidTransactionType, True, Now(), "", False, g_guidContactID, Nothing, False)
 
     End Sub
@@ -574,6 +613,9 @@ Public Class frmUserParent
                     Case "End Break"
                         Break(m_action._End)
 
+                    Case "Select Job"
+                        m_Form = FormType.Job_Action
+
                     ' Any other result, including an empty one, returns to the keypad without
                     ' recording anything.
                     Case Else
@@ -598,6 +640,21 @@ Public Class frmUserParent
 
                     Case "Others"
                         Shift(m_action._End, m_Reason._Other)
+
+                End Select
+
+            Case FormType.Job_Action
+
+                ' Cancel returns to the keypad without recording anything.
+                m_Form = FormType.Key_Board
+
+                Select Case g_strKeyBoardResult
+
+                    Case "Start Job"
+                        Job(m_action._Start)
+
+                    Case "End Job"
+                        Job(m_action._End)
 
                 End Select
 

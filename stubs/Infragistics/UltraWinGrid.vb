@@ -650,7 +650,7 @@ Namespace Infragistics.Win.UltraWinGrid
                         Dim lstColumns As List(Of UltraGridColumn) = VisibleColumnsOf(band)
                         If intIndex <= lstColumns.Count Then
                             If band.Index = 0 Then strCaption = lstColumns(intIndex - 1).Header.Caption
-                            If band.Index = 0 OrElse intWidth = 0 Then intWidth = lstColumns(intIndex - 1).ShownWidth
+                            intWidth = Math.Max(intWidth, lstColumns(intIndex - 1).ShownWidth)
                         End If
                     Next
                     dgvColumn.HeaderText = strCaption
@@ -881,6 +881,9 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Private Sub m_dgv_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles m_dgv.CellContentClick
             If m_blnFilling Then Return
+            ' Mono raises no CurrentCellDirtyStateChanged for a check box click, so the click commits it.
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso TypeOf m_dgv.Rows(e.RowIndex).Cells(e.ColumnIndex) Is DataGridViewCheckBoxCell _
+                AndAlso m_dgv.IsCurrentCellInEditMode Then m_dgv.CommitEdit(DataGridViewDataErrorContexts.Commit)
             Dim row As UltraGridRow = RowAt(e.RowIndex)
             If row Is Nothing Then Return
             Dim column As UltraGridColumn = ColumnAt(row, e.ColumnIndex)

@@ -499,7 +499,8 @@ Namespace Infragistics.Win.UltraWinSchedule
                             g.DrawRectangle(SystemPens.ControlDarkDark, rectCell.X, rectCell.Y, rectCell.Width - 1, rectCell.Height - 1)
                         End If
                         If blnHoliday Then
-                            Using fnt As Font = HolidayFont(rectCell.Height)
+                            ' The number must fit the cell's width too (two digits in a narrow cell).
+                            Using fnt As Font = HolidayFont(Math.Min(rectCell.Height, rectCell.Width * 0.7F))
                                 TextRenderer.DrawText(g, dtDay.Value.Day.ToString(), fnt, rectCell,
                                                       If(clrText = Me.ForeColor, HolidayForeColor(), clrText),
                                                       TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
