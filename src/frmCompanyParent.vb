@@ -16,10 +16,11 @@ Public Class frmCompanyParent
 #Region " Constructors "
 
     Public Sub New(ByVal frm As Form)
+        ' Set first: the designer's ClientSize raises Resize, which sizes the splitters from this form.
+        m_frmParent = frm
         'This call is required by the Windows Form Designer.
         InitializeComponent()
         'Add any initialization after the InitializeComponent() call
-        m_frmParent = frm
     End Sub
 
 #End Region

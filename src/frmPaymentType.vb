@@ -15,11 +15,13 @@ Public Class frmPaymentType
     ''' </summary>
     Public Sub New(ByVal frm As Form)
 
+        ' Set first: the designer's ClientSize raises Resize, which sizes the splitter from this form.
+        m_frmParent = frm
+
         ' This call is required by the designer.
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        m_frmParent = frm
 
     End Sub
 

@@ -447,7 +447,7 @@ Public Class frmUserParent
 
         ' Formatting to minutes and parsing back drops the seconds, so 14:37:52 is recorded as
         ' 14:37.
-        dtDate = CDate(Format(Now(), "yyyy-MM-dd HH:mm"))
+        dtDate = CDate(Format(Now(), "dd/MM/yyyy HH:mm"))
 
         ' The keypad is the default next form; only the short-day path below changes it.
         m_Form = FormType.Key_Board
@@ -504,7 +504,7 @@ Public Class frmUserParent
     Private Sub Break(ByVal acBreak As m_action)
 
         Dim guidTransactionType As System.Guid
-        Dim dtDate As Date = CDate(Format(Now(), "yyyy-MM-dd HH:mm"))
+        Dim dtDate As Date = CDate(Format(Now(), "dd/MM/yyyy HH:mm"))
 
         m_Form = FormType.Key_Board
 
@@ -532,7 +532,7 @@ Public Class frmUserParent
     Private Sub Job(ByVal acJob As m_action)
 
         Dim guidTransactionType As System.Guid
-        Dim dtDate As Date = CDate(Format(Now(), "yyyy-MM-dd HH:mm"))
+        Dim dtDate As Date = CDate(Format(Now(), "dd/MM/yyyy HH:mm"))
 
         Select Case acJob
 

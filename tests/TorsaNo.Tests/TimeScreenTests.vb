@@ -107,27 +107,20 @@ Public Class TimeScreenTests
         ' A lone start shift as the reconcile leaves it, edited as the Summary's Edit opens it.
         Dim dtStart As Date = Today.AddDays(-1).AddHours(8)
         Clock("Start Shift", dtStart, False)
-        Dim cultureBefore As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        ' The editor puts dates together as dd/MM/yyyy text, as read in its home culture.
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-AU")
-        Try
-            Using frm As frmTimeSheetEdit = ShowForm(New frmTimeSheetEdit(Nothing, s_guidJane, dtStart.AddMinutes(-1), dtStart.AddMinutes(1)))
-                ClickGridCell(frm.dg, 0)
-                frm.dg.OpenTemplate(frm.dg.ActiveRow)
-                Pump()
-                frm.dtTime.Value = dtStart.AddHours(8)
-                Dim cboType As ComboBox = frm.ugcpTransactionTypeID.Controls.OfType(Of ComboBox)().First()
-                cboType.SelectedIndex = cboType.FindStringExact("End Shift")
-                frm.btnTemplateOk.PerformClick()
-                Pump()
-                Assert.Equal(2, frm.dg.Rows.Count)
+        Using frm As frmTimeSheetEdit = ShowForm(New frmTimeSheetEdit(Nothing, s_guidJane, dtStart.AddMinutes(-1), dtStart.AddMinutes(1)))
+            ClickGridCell(frm.dg, 0)
+            frm.dg.OpenTemplate(frm.dg.ActiveRow)
+            Pump()
+            frm.dtTime.Value = dtStart.AddHours(8)
+            Dim cboType As ComboBox = frm.ugcpTransactionTypeID.Controls.OfType(Of ComboBox)().First()
+            cboType.SelectedIndex = cboType.FindStringExact("End Shift")
+            frm.btnTemplateOk.PerformClick()
+            Pump()
+            Assert.Equal(2, frm.dg.Rows.Count)
 
-                frm.btnOk.PerformClick()
-                Pump()
-            End Using
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultureBefore
-        End Try
+            frm.btnOk.PerformClick()
+            Pump()
+        End Using
 
         Dim drSheet As DataRow = clstTimeSheet.GetDataSetWeeklyView(s_guidJane, dtStart).Tables(0).Rows.Cast(Of DataRow)().Single()
         Assert.Equal({dtStart, dtStart.AddHours(8)}, {CDate(drSheet("TimeSheetStartTime")), CDate(drSheet("TimeSheetEndTime"))})
