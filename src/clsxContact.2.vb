@@ -514,42 +514,22 @@ Partial Friend NotInheritable Class clsxContact
     ''' and whose active flag equals blnContactIsActive, with every column of xContact.
     ''' </summary>
     Friend Shared Function GetDataSet(ByVal guidCompanyID As Guid, ByVal strName As String, ByVal blnContactIsActive As Boolean) As DataSet
-        Dim dsContacts As New DataSet
+        Dim strSQL As String = "SELECT " & _
+            "[ContactID], [CompanyID], [DepartmentID], [PositionID], " & _
+            "[ContactCode], [SalutationID], [ContactFirstName], " & _
+            "[ContactInitials], [ContactLastName], [ContactPhone], " & _
+            "[ContactMobile], [ContactFax], [ContactEmail], " & _
+            "[ContactNote], [ContactPicture], [AddressID], " & _
+            "[ContactIsActive] " & _
+            "FROM [xContact] " & _
+            "WHERE [CompanyID] = @CompanyID AND [ContactIsActive] = @ContactIsActive " & _
+            "AND [ContactLastName] + ', ' + [ContactFirstName] LIKE @Name " & _
+            "ORDER BY [ContactLastName], [ContactFirstName]"
 
-        Try
-            Dim strSQL As String = "SELECT " & _
-                "[ContactID], [CompanyID], [DepartmentID], [PositionID], " & _
-                "[ContactCode], [SalutationID], [ContactFirstName], " & _
-                "[ContactInitials], [ContactLastName], [ContactPhone], " & _
-                "[ContactMobile], [ContactFax], [ContactEmail], " & _
-                "[ContactNote], [ContactPicture], [AddressID], " & _
-                "[ContactIsActive] " & _
-                "FROM [xContact] " & _
-                "WHERE [CompanyID] = @CompanyID AND [ContactIsActive] = @ContactIsActive " & _
-                "AND [ContactLastName] + ', ' + [ContactFirstName] LIKE @Name " & _
-                "ORDER BY [ContactLastName], [ContactFirstName]"
-
-            Using scConnection As New SqlConnection(g_strConnectionString)
-                scConnection.Open()
-                Using scCommand As New SqlCommand(strSQL, scConnection)
-                    scCommand.Parameters.Add("@CompanyID", SqlDbType.UniqueIdentifier).Value = guidCompanyID
-                    scCommand.Parameters.Add("@ContactIsActive", SqlDbType.Bit).Value = blnContactIsActive
-                    ' An empty name gives "%%", which matches every contact.
-                    scCommand.Parameters.Add("@Name", SqlDbType.VarChar).Value = "%" & strName & "%"
-                    Using sdaAdapter As New SqlDataAdapter(scCommand)
-                        sdaAdapter.Fill(dsContacts, "xContact")
-                    End Using
-                End Using
-                scConnection.Close()
-            End Using
-
-        Catch ex As System.Threading.ThreadAbortException
-            Throw
-        Catch ex As System.Exception
-            Throw New System.ApplicationException("clsxContact.GetDataSet: Error retrieving data from table ""xContact"": " & ex.Message, ex)
-        End Try
-
-        Return dsContacts
+        ' An empty name gives "%%", which matches every contact.
+        Return FillDataSet("GetDataSet", strSQL, New SqlParameter("@CompanyID", guidCompanyID), _
+                                                 New SqlParameter("@ContactIsActive", blnContactIsActive), _
+                                                 New SqlParameter("@Name", "%" & strName & "%"))
     End Function
 
     ''' <summary>
@@ -557,31 +537,9 @@ Partial Friend NotInheritable Class clsxContact
     ''' blnContactIsActive, by name, for the contact lists.
     ''' </summary>
     Friend Shared Function GetDataSet(ByVal blnContactIsActive As Boolean) As DataSet
-        Dim dsContacts As New DataSet
-
-        Try
-            Dim strSQL As String = "SELECT [ContactID], [ContactLastName] + ', ' + [ContactFirstName] AS [Name] " & _
-                "FROM [xContact] WHERE [ContactIsActive] = @ContactIsActive " & _
-                "ORDER BY [ContactLastName], [ContactFirstName]"
-
-            Using scConnection As New SqlConnection(g_strConnectionString)
-                scConnection.Open()
-                Using scCommand As New SqlCommand(strSQL, scConnection)
-                    scCommand.Parameters.Add("@ContactIsActive", SqlDbType.Bit).Value = blnContactIsActive
-                    Using sdaAdapter As New SqlDataAdapter(scCommand)
-                        sdaAdapter.Fill(dsContacts, "xContact")
-                    End Using
-                End Using
-                scConnection.Close()
-            End Using
-
-        Catch ex As System.Threading.ThreadAbortException
-            Throw
-        Catch ex As System.Exception
-            Throw New System.ApplicationException("clsxContact.GetDataSet: Error retrieving data from table ""xContact"": " & ex.Message, ex)
-        End Try
-
-        Return dsContacts
+        Return FillDataSet("GetDataSet", "SELECT [ContactID], [ContactLastName] + ', ' + [ContactFirstName] AS [Name] " & _
+            "FROM [xContact] WHERE [ContactIsActive] = @ContactIsActive " & _
+            "ORDER BY [ContactLastName], [ContactFirstName]", New SqlParameter("@ContactIsActive", blnContactIsActive))
     End Function
 
     ''' <summary>
@@ -589,15 +547,22 @@ Partial Friend NotInheritable Class clsxContact
     ''' every contact the reconcile has work for.
     ''' </summary>
     Friend Shared Function GetDatasetReconcile() As DataSet
+        Return FillDataSet("GetDatasetReconcile", "SELECT [ContactID] FROM [xContact] " & _
+            "WHERE [ContactID] IN (SELECT [ContactID] FROM [tTransactions] WHERE [TransactionIsActive] = 1)")
+    End Function
+
+    ''' <summary>
+    ''' Runs strSQL with the parameters and returns its rows in a new DataSet, table "xContact";
+    ''' strMethod names the caller in the error message.
+    ''' </summary>
+    Private Shared Function FillDataSet(ByVal strMethod As String, ByVal strSQL As String, ByVal ParamArray aspParams() As SqlParameter) As DataSet
         Dim dsContacts As New DataSet
 
         Try
-            Dim strSQL As String = "SELECT [ContactID] FROM [xContact] " & _
-                "WHERE [ContactID] IN (SELECT [ContactID] FROM [tTransactions] WHERE [TransactionIsActive] = 1)"
-
             Using scConnection As New SqlConnection(g_strConnectionString)
                 scConnection.Open()
                 Using scCommand As New SqlCommand(strSQL, scConnection)
+                    scCommand.Parameters.AddRange(aspParams)
                     Using sdaAdapter As New SqlDataAdapter(scCommand)
                         sdaAdapter.Fill(dsContacts, "xContact")
                     End Using
@@ -608,7 +573,7 @@ Partial Friend NotInheritable Class clsxContact
         Catch ex As System.Threading.ThreadAbortException
             Throw
         Catch ex As System.Exception
-            Throw New System.ApplicationException("clsxContact.GetDatasetReconcile: Error retrieving data from table ""xContact"": " & ex.Message, ex)
+            Throw New System.ApplicationException("clsxContact." & strMethod & ": Error retrieving data from table ""xContact"": " & ex.Message, ex)
         End Try
 
         Return dsContacts
