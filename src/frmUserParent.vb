@@ -53,13 +53,13 @@ Public Class frmUserParent
         Dim recForm As Drawing.Size
         Dim intSize As Integer
 
-        ' With no saved setting, the first splitter defaults to a quarter of the form width and is
-        ' saved. A 1008-pixel-wide form gives 252.
+        ' With no saved setting, the first splitter defaults to a quarter of the form height and is
+        ' saved. A 748-pixel-high form gives 187.
         If ClsAppConfigSettings.ReadSetting("frmUserParent") = Nothing Then
 
             If g_intUserParentSplitterSize1 = 0 Then
                 recForm = Me.Size
-                g_intUserParentSplitterSize1 = recForm.Width * 0.25
+                g_intUserParentSplitterSize1 = recForm.Height * 0.25
                 ClsAppConfigSettings.WriteSetting("frmUserParent", g_intUserParentSplitterSize1)
             End If
 
@@ -82,13 +82,13 @@ Public Class frmUserParent
         End If
         SplitContainer1.SplitterDistance = g_intUserParentSplitterSize1
 
-        ' The second splitter defaults to three quarters of the form height, so 748 pixels gives
-        ' 561.
+        ' The second splitter defaults to three quarters of the form width, so 1008 pixels gives
+        ' 756.
         If ClsAppConfigSettings.ReadSetting("frmUserParent2") = Nothing Then
 
             If g_intUserParentSplitterSize2 = 0 Then
                 recForm = Me.Size
-                g_intUserParentSplitterSize2 = recForm.Height * 0.75
+                g_intUserParentSplitterSize2 = recForm.Width * 0.75
                 ClsAppConfigSettings.WriteSetting("frmUserParent2", g_intUserParentSplitterSize2)
             End If
 

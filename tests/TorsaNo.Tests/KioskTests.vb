@@ -53,6 +53,17 @@ Public Class KioskTests
     End Sub
 
     <Fact>
+    Public Sub OnFreshSettingsTheSplittersDefaultToAQuarterOfTheHeightAndThreeQuartersOfTheWidth()
+        ' None is kept from an earlier kiosk, as on a fresh settings file, when the form is sized.
+        Using frmFresh As New frmUserParent
+            g_intUserParentSplitterSize1 = 0 : g_intUserParentSplitterSize2 = 0
+            frmFresh.Size = New System.Drawing.Size(1280, 1024)
+            Assert.Equal(256, frmFresh.SplitContainer1.SplitterDistance)
+            Assert.Equal(960, frmFresh.SplitContainer2.SplitterDistance)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnUnknownCodeRecordsNothingAndShowsTheKeypadAgain()
         KeyIn("5555")
 
