@@ -158,6 +158,10 @@ Public Class frmReconcileError
 #End Region
 
 
+    Private Sub CloseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
     Private Sub SearchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchToolStripMenuItem.Click
         Call Populatedg()
     End Sub

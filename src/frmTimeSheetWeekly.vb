@@ -44,9 +44,10 @@ Public Class frmTimeSheetWeekly
         ResizeSplitContainer()
     End Sub
     ''' <summary>
-    ''' Builds the parent table with one row per active contact of each active Employer company,
-    ''' with names as "Last, First". day1 to day7 hold that contact's shift totals in minutes for
-    ''' Monday to Sunday, and each day's cell stays DBNull when nothing is recorded for it.
+    ''' Builds the parent table with one row per active contact of each active Employer company
+    ''' whose name contains the Name box, with names as "Last, First". day1 to day7 hold that
+    ''' contact's shift totals in minutes for the seven days from the chosen date, and each day's
+    ''' cell stays DBNull when nothing is recorded for it.
     ''' </summary>
     Private Function CreateDataSet() As DataSet
 
@@ -83,10 +84,8 @@ Public Class frmTimeSheetWeekly
         dsCompany = clsxCompany.GetDataSet(paramsCompany)
 
         For i As Integer = 0 To dsCompany.Tables(0).Rows.Count - 1
-            Dim paramsContact(1) As SqlClient.SqlParameter
-            paramsContact(0) = New SqlClient.SqlParameter("@CompanyID", dsCompany.Tables(0).Rows(i).Item("CompanyID"))
-            paramsContact(1) = New SqlClient.SqlParameter("@ContactIsActive", True)
-            dsContact = clsxContact.GetDataSet(paramsContact)
+            ' A part of the name finds the contact, as on the Daily screen; an empty box lists all.
+            dsContact = clsxContact.GetDataSet(CType(dsCompany.Tables(0).Rows(i).Item("CompanyID"), Guid), txtName.Text, True)
 
 
             For j As Integer = 0 To dsContact.Tables(0).Rows.Count - 1
@@ -100,26 +99,11 @@ Public Class frmTimeSheetWeekly
 
 
             For k As Integer = 0 To dsTimeSheet.Tables(0).Rows.Count - 1
-                ' Entries are placed by the weekday of their start time, so a shift running past
-                ' midnight counts on the day it began. Two entries on the same weekday overwrite
-                ' each other, and only the last one read is kept.
-                Dim intDayOfWeek As DayOfWeek = CType(dsTimeSheet.Tables(0).Rows(k).Item("TimeSheetStartTime"), Date).DayOfWeek
-                Select Case intDayOfWeek
-                    Case DayOfWeek.Monday
-                        dataRow.Item("day1") = dsTimeSheet.Tables(0).Rows(k).Item("TimeSheetShiftTotal")
-                    Case DayOfWeek.Tuesday
-                        dataRow.Item("day2") = dsTimeSheet.Tables(0).Rows(k).Item("TimeSheetShiftTotal")
-                    Case DayOfWeek.Wednesday
-                        dataRow.Item("day3") = dsTimeSheet.Tables(0).Rows(k).Item("TimeSheetShiftTotal")
-                    Case DayOfWeek.Thursday
-                        dataRow.Item("day4") = dsTimeSheet.Tables(0).Rows(k).Item("TimeSheetShiftTotal")
-                    Case DayOfWeek.Friday
-                        dataRow.Item("day5") = dsTimeSheet.Tables(0).Rows(k).Item("TimeSheetShiftTotal")
-                    Case DayOfWeek.Saturday
-                        dataRow.Item("day6") = dsTimeSheet.Tables(0).Rows(k).Item("TimeSheetShiftTotal")
-                    Case DayOfWeek.Sunday
-                        dataRow.Item("day7") = dsTimeSheet.Tables(0).Rows(k).Item("TimeSheetShiftTotal")
-                End Select
+                ' Entries are placed by the number of days from the chosen date to their start
+                ' time, so a shift running past midnight counts on the day it began, and the
+                ' entries of one day add up to the day's total (the totals are text in minutes).
+                Dim strDay As String = "day" & (DateDiff(DateInterval.Day, CType(dtDateTime.Value, Date).Date, CType(dsTimeSheet.Tables(0).Rows(k).Item("TimeSheetStartTime"), Date).Date) + 1)
+                dataRow.Item(strDay) = Val(dataRow.Item(strDay) & "") + Val(dsTimeSheet.Tables(0).Rows(k).Item("TimeSheetShiftTotal") & "")
 
             Next
 
@@ -155,11 +139,10 @@ Public Class frmTimeSheetWeekly
             'TimeSheetlID parent is ContactID
 
             Dim relTimeSheet As DataRelation
-            ' Relations.Add enforces this relation as constraints. Each ContactID may appear only
-            ' once in the parent table, and every timesheet ContactID must have a parent row. A
-            ' contact listed under two employer companies gets two parent rows, so Add throws; the
-            ' empty Catch then leaves the grid bound to its previous data.
-            relTimeSheet = New DataRelation("TimeSheet", dsmain.Tables(0).Columns("ContactID"), dsmain.Tables(1).Columns("ContactID"))
+            ' The relation is added without constraints: the week's entries of contacts that are
+            ' not listed (filtered out by name, or made inactive) have no parent row and are left
+            ' out of the grid instead of making Add throw.
+            relTimeSheet = New DataRelation("TimeSheet", dsmain.Tables(0).Columns("ContactID"), dsmain.Tables(1).Columns("ContactID"), False)
             dsmain.Relations.Add(relTimeSheet)
 
 
@@ -192,8 +175,7 @@ Public Class frmTimeSheetWeekly
         dg.DisplayLayout.Bands(0).Columns("day6").CellAppearance.TextHAlign = Infragistics.Win.HAlign.Center
         dg.DisplayLayout.Bands(0).Columns("day7").CellAppearance.TextHAlign = Infragistics.Win.HAlign.Center
 
-        ' These captions count from the chosen date, while day1 to day7 are filled Monday to
-        ' Sunday. The headers only match the data when the chosen date is a Monday.
+        ' These captions count from the chosen date, as day1 to day7 are filled.
         dg.DisplayLayout.Bands(0).Columns("day1").Header.Caption = Format(CType(dtDateTime.Value, Date).AddDays(0), "ddd d MMM")
         dg.DisplayLayout.Bands(0).Columns("day2").Header.Caption = Format(CType(dtDateTime.Value, Date).AddDays(1), "ddd d MMM")
         dg.DisplayLayout.Bands(0).Columns("day3").Header.Caption = Format(CType(dtDateTime.Value, Date).AddDays(2), "ddd d MMM")
@@ -347,6 +329,9 @@ Public Class frmTimeSheetWeekly
         ' it.
         dtDateTime.Value = Now.AddDays(mdlTimeAndAttendance.CheckStartOfWeekDay())
         Populatedg()
+    End Sub
+    Private Sub CloseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem.Click
+        Me.Close()
     End Sub
     Private Sub SearchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchToolStripMenuItem.Click
         Populatedg()

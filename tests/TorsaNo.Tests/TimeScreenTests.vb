@@ -25,6 +25,11 @@ Public Class TimeScreenTests
         TimeSheetReconcile()
     End Sub
 
+    ''' <summary>A reconciled shift of intMinutes from dtStart, all normal time.</summary>
+    Private Shared Sub Shift(ByVal guidContactID As Guid, ByVal dtStart As Date, ByVal intMinutes As Integer)
+        clstTimeSheet.Insert(guidContactID, dtStart, dtStart.AddMinutes(intMinutes), CStr(intMinutes), "0", CStr(intMinutes), "0", "0", "0", "0", "0", "0", "0", False, Now, "")
+    End Sub
+
     Private Shared Function NewHost() As Form
         Return ShowForm(New Form With {.Size = New Drawing.Size(1475, 1062)})
     End Function
@@ -89,16 +94,41 @@ Public Class TimeScreenTests
     End Sub
 
     <Fact>
-    Public Sub WeeklyShowsTheContactsWeekFromTheStartOfWeekDay()
+    Public Sub WeeklyShowsTheWeekFromTheStartOfWeekDayOfTheContactsFoundByName()
         ' The seeded start of the week is Monday, the weekly grid's first day column.
         Dim dtWeekStart As Date = Today.AddDays(CheckStartOfWeekDay())
         clstTimeSheet.Insert(s_guidJane, dtWeekStart.AddHours(8), dtWeekStart.AddHours(16), "480", "0", "480", "0", "0", "0", "0", "0", "0", "0", False, Now, "")
+        Shift(clsxContact.Insert(New Guid("90000000-0000-0000-0000-000000000001"), Nothing, Nothing, "2001", Nothing, "Peter", "P", "Brown", "", "", "", "", "", Nothing, Nothing, True), dtWeekStart.AddHours(9), 240)
 
         Using frmHost As Form = NewHost()
             Dim frm As frmTimeSheetWeekly = ShowChild(frmHost, New frmTimeSheetWeekly(frmHost))
+            Assert.Equal(2, frm.dg.Rows.Count)
+            ' A part of the name, as on the Daily screen; Peter's shift is left out of the grid.
+            frm.txtName.Text = "itiz"
+            frm.SearchToolStripMenuItem.PerformClick()
+            Pump()
             Dim row As UltraGridRow = frm.dg.Rows.Cast(Of UltraGridRow)().Single()
             Assert.Equal({"Citizen, Jane", "8:00", "0:00"}, Texts(row, "Name", "day1", "day2"))
             Assert.Equal("8:00", row.ChildBands(0).Rows.Cast(Of UltraGridRow)().Single().Cells("TimeSheetShiftTotal").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WeeklyFromAMidWeekDateAddsUpEachDaysShiftsUnderItsOwnDate()
+        ' A Wednesday picked in the date box: its two shifts add up, and the next Monday's shift
+        ' sits under that Monday's date.
+        Dim dtWednesday As Date = #5/1/2024#
+        Shift(s_guidJane, dtWednesday.AddHours(8), 240)
+        Shift(s_guidJane, dtWednesday.AddHours(13), 240)
+        Shift(s_guidJane, dtWednesday.AddDays(5).AddHours(8), 450)
+
+        Using frmHost As Form = NewHost()
+            Dim frm As frmTimeSheetWeekly = ShowChild(frmHost, New frmTimeSheetWeekly(frmHost))
+            frm.dtDateTime.Value = dtWednesday
+            frm.SearchToolStripMenuItem.PerformClick()
+            Pump()
+            Assert.Equal({"8:00", "0:00", "7:30"}, Texts(frm.dg.Rows.Cast(Of UltraGridRow)().Single(), "day1", "day2", "day6"))
+            Assert.Equal(Format(dtWednesday.AddDays(5), "ddd d MMM"), frm.dg.DisplayLayout.Bands(0).Columns("day6").Header.Caption)
         End Using
     End Sub
 
