@@ -113,6 +113,9 @@ Partial Public Class frmCompanyAddEdit
                 m_guidCompanyID = clsxCompany.Insert(guidCompanyTypeID, strCompanyCode, strCompanyName, _
                                  strCompanyABN, strCompanyPhone, strCompanyFax, strCompanyEmail, _
                                   strCompanyWebSite, strCompanyNote, dblIsActive, m_dtCompanyCreatedDate, Now())
+                ' The contact grid leaves the designer's typed table for the company's contacts, as
+                ' Load gives an existing company.
+                PopulateContact(txtName.Text, chkContactActive.Checked)
                 ToolStripStatusLabel2.ForeColor = Color.Blue
                 ToolStripStatusLabel2.Text = "   Successfully Saved..."
             Else

@@ -121,8 +121,7 @@ Public Class frmCompanyParent
     ''' <summary>
     ''' Loads the companies of one type with their active contacts into a two-band grid. The name is
     ''' wrapped in "%" for a contains match, so an empty filter gives "%%" and matches every name.
-    ''' If no company matches, Rows(0) throws, the catch swallows it, and the grid keeps its
-    ''' previous data.
+    ''' If no company matches, the grid shows the empty list.
     ''' </summary>
     Private Sub Populatedg(ByVal guidCompanyTypeID As System.Guid, ByVal blnIsActive As Boolean, Optional ByVal strCompanyName As String = "%")
         Dim ds As New DataSet
@@ -131,19 +130,17 @@ Public Class frmCompanyParent
             dsCompany = clsxCompany.GetDataSet(True, New SqlClient.SqlParameter("@CompanyTypeID", guidCompanyTypeID), _
                                                          New SqlClient.SqlParameter("@CompanyIsActive", blnIsActive), _
                                                          New SqlClient.SqlParameter("@CompanyName", "%" & strCompanyName & "%"))
-            ' Contacts are fetched for this single CompanyID, the first company row, and not for
-            ' each company in the list.
-            Dim guidCompanyID As System.Guid = dsCompany.Tables(0).Rows(0).Item("CompanyID")
+            ' Every active contact is fetched; the relation puts each under its own company.
             Dim dsContact As DataSet
-            dsContact = clsxContact.GetDataSet(New SqlClient.SqlParameter("@CompanyID", guidCompanyID), _
-                                                         New SqlClient.SqlParameter("@ContactIsActive", True))
+            dsContact = clsxContact.GetDataSet(New SqlClient.SqlParameter("@ContactIsActive", True))
 
             ' Copies are added because a DataTable can belong to only one DataSet at a time.
             ds.Tables.Add(dsCompany.Tables(0).Copy)
             ds.Tables.Add(dsContact.Tables(0).Copy)
             ' Company rows are the parent and contact rows the child, joined on CompanyID. The
-            ' grid shows the contacts as band 1 through this relation.
-            Dim dr As New DataRelation("clsxCompany", ds.Tables(0).Columns("CompanyID"), ds.Tables(1).Columns("CompanyID"))
+            ' grid shows the contacts as band 1 through this relation. It makes no constraints,
+            ' as contacts of companies not listed have no parent here.
+            Dim dr As New DataRelation("clsxCompany", ds.Tables(0).Columns("CompanyID"), ds.Tables(1).Columns("CompanyID"), False)
             ds.Relations.Add(dr)
             dg.DataSource = ds
             dg.DataBind()

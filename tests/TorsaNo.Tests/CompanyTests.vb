@@ -41,15 +41,13 @@ Public Class CompanyTests
 
             SelectTab(frm, 2)
             OpenNewRow(frm.dgContact)
-            ' The grid's typed contact table (clsDtxContact) takes no empty initials, phones, email or note.
-            For Each ugcp As Infragistics.Win.UltraWinGrid.UltraGridCellProxy In {frm.ugcpContactInitials, frm.ugcpContactPhone, frm.ugcpContactMobile, frm.ugcpContactFax, frm.ugcpContactEmail, frm.ugcpContactNote}
-                ugcp.Text = "-"
-            Next
+            ' Only names and a code: once saved, the new company's grid takes empty initials, phones, email and note.
             frm.ugcpContactCode.Text = "5001"
             frm.ugcpContactFirstName.Text = "John"
             frm.ugcpContactLastName.Text = "Doe"
             frm.dgContact.SetCellValueByUser(frm.dgContact.ActiveRow.Cells("ContactIsActive"), True)
             frm.btnTemplateOk1.PerformClick()
+            Assert.Equal("John", Assert.Single(frm.dgContact.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)()).Cells("ContactFirstName").Text)
             ' A second Save updates the company it inserted.
             frm.SaveToolStripMenuItem.PerformClick()
         End Using
@@ -61,6 +59,36 @@ Public Class CompanyTests
         Dim drContact As DataRow = Assert.Single(clsxContact.GetDataSet().Tables(0).Select("ContactCode = '5001'"))
         Assert.Equal("John Doe True", String.Join(" ", drContact("ContactFirstName"), drContact("ContactLastName"), drContact("ContactIsActive")))
         Assert.Equal(guidCompanyID, drContact("CompanyID"))
+    End Sub
+
+    ''' <summary>The companies listed in frmCompanyParent, each with the first names of its contacts.</summary>
+    Private Shared Function CompanyList(ByVal frm As frmCompanyParent) As String
+        Return String.Join("; ", frm.dg.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Select(Function(row) row.Cells("CompanyName").Text & ": " &
+            String.Join(", ", row.ChildBands(0).Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Select(Function(rowContact) rowContact.Cells("ContactFirstName").Text))))
+    End Function
+
+    <Fact>
+    Public Sub EachListedCompanyShowsItsOwnActiveContacts()
+        Dim guidCompanyID As Guid = clsxCompany.Insert(clsxCompanyType.GetID("Employer"), "ZW", "Zeta Works", "", "", "", "", "", "", True, Now, Now)
+        clsxContact.Insert(guidCompanyID, Nothing, Nothing, "5002", Nothing, "Zoe", "", "Zed", "", "", "", "", "", Nothing, Nothing, True)
+        clsxContact.Insert(guidCompanyID, Nothing, Nothing, "5003", Nothing, "Former", "", "Zed", "", "", "", "", "", Nothing, Nothing, False)
+        Using cfg As New TestConfig, frmHost As Form = ShowForm(New Form), frm As frmCompanyParent = ShowChild(frmHost, New frmCompanyParent(frmHost))
+            Assert.Equal("Example Employer: Jane; Zeta Works: Zoe", CompanyList(frm))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ASearchMatchingNoCompanyEmptiesTheListAndAMatchingOneFillsItAgain()
+        Using cfg As New TestConfig, frmHost As Form = ShowForm(New Form), frm As frmCompanyParent = ShowChild(frmHost, New frmCompanyParent(frmHost))
+            Dim strFound As New List(Of String)
+            For Each strName As String In {"zzz", "Example"}
+                frm.txtCompanyName.Text = strName
+                ' F3, as the user presses it in the name box (KeyPreview hands it to the form).
+                GetType(Form).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {New KeyEventArgs(Keys.F3)})
+                strFound.Add(strName & " -> " & CompanyList(frm))
+            Next
+            Assert.Equal({"zzz -> ", "Example -> Example Employer: Jane"}, strFound)
+        End Using
     End Sub
 
     Private Shared Function AddLookUp(ByVal strType As String, ByVal strName As String) As Guid
