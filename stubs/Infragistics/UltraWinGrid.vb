@@ -93,19 +93,11 @@ Namespace Infragistics.Win.UltraWinGrid
     End Class
 
     Public Class InitializeRowEventArgs
-        Inherits EventArgs
-
-        Private ReadOnly m_Row As UltraGridRow
+        Inherits RowEventArgs
 
         Friend Sub New(ByVal row As UltraGridRow)
-            m_Row = row
+            MyBase.New(row)
         End Sub
-
-        Public ReadOnly Property Row() As UltraGridRow
-            Get
-                Return m_Row
-            End Get
-        End Property
     End Class
 
     Public Class RowEventArgs
@@ -125,19 +117,11 @@ Namespace Infragistics.Win.UltraWinGrid
     End Class
 
     Public Class DoubleClickRowEventArgs
-        Inherits EventArgs
-
-        Private ReadOnly m_Row As UltraGridRow
+        Inherits RowEventArgs
 
         Friend Sub New(ByVal row As UltraGridRow)
-            m_Row = row
+            MyBase.New(row)
         End Sub
-
-        Public ReadOnly Property Row() As UltraGridRow
-            Get
-                Return m_Row
-            End Get
-        End Property
     End Class
 
     Public Class CellEventArgs
@@ -157,19 +141,11 @@ Namespace Infragistics.Win.UltraWinGrid
     End Class
 
     Public Class ClickCellEventArgs
-        Inherits EventArgs
-
-        Private ReadOnly m_Cell As UltraGridCell
+        Inherits CellEventArgs
 
         Friend Sub New(ByVal cell As UltraGridCell)
-            m_Cell = cell
+            MyBase.New(cell)
         End Sub
-
-        Public ReadOnly Property Cell() As UltraGridCell
-            Get
-                Return m_Cell
-            End Get
-        End Property
     End Class
 
     ''' <summary>Set Cancel to keep the rows; DisplayPromptMsg asks the user to confirm.</summary>
