@@ -286,8 +286,9 @@ Public Class frmPermissionSetup
 
     End Sub
     ''' <summary>
-    ''' Tries to insert a link for every main menu, with no filter, using the menu's own active
-    ''' flag. Each insert has its own Try so one failure does not stop the remaining menus.
+    ''' Tries to insert a link for every main menu the privilege has none for, with no filter,
+    ''' using the menu's own active flag. Each insert has its own Try so one failure does not stop
+    ''' the remaining menus.
     ''' </summary>
     Private Sub SaveToPermissionLinkTable(ByVal guidPrivilegeID As Guid)
 
@@ -304,7 +305,7 @@ Public Class frmPermissionSetup
                 bolIsActive = CBool(ds.Tables(0).Rows(intRow).Item("MainMenuIsActive"))
 
                 Try
-                    clslnkPrivilegeMenu.Insert(guidMenuID, guidPrivilegeID, guidMenuID, bolIsActive, Now, Now)
+                    If clslnkPrivilegeMenu.CheckMenu(guidPrivilegeID, guidMenuID) = False Then clslnkPrivilegeMenu.Insert(Guid.NewGuid, guidPrivilegeID, guidMenuID, bolIsActive, Now, Now)
                 Catch ex As Exception
 
                 End Try

@@ -131,6 +131,29 @@ Public Class SetupTests
     End Sub
 
     <Fact>
+    Public Sub EachPrivilegeAddedHereGetsOneLinkPerMenuAlsoWhenSavedAgain()
+        Dim intMenus As Integer = clsappMainMenu.GetDataSet().Tables(0).Rows.Count
+        ' The number of links of each privilege.
+        Dim Links = Function() clsxPrivilege.GetDataSet().Tables(0).Rows.Cast(Of DataRow)().Select(Function(dr) clslnkPrivilegeMenu.GetDataSetPermission(dr("PrivilegeID"), 1, "").Tables(0).Rows.Count + clslnkPrivilegeMenu.GetDataSetPermission(dr("PrivilegeID"), 2, "").Tables(0).Rows.Count)
+        Using frmHost As Form = ShowForm(New Form With {.Size = New Drawing.Size(1000, 800)}), frm As frmPermissionSetup = ShowChild(frmHost, New frmPermissionSetup(frmHost))
+            For Each strDescription As String In {"Clerk", "Viewer"}
+                ' The grid's add row is at the bottom.
+                ClickGridCell(frm.dgPrivilege, frm.dgPrivilege.Controls.OfType(Of DataGridView)().First().Rows.Count - 1)
+                DoubleClickGridRow(frm.dgPrivilege, frm.dgPrivilege.ActiveRow)
+                frm.ugcpPrivilegeDescription.Text = strDescription
+                frm.btnTemplateOk.PerformClick()
+                Pump()
+            Next
+            Assert.Equal({intMenus, intMenus, intMenus}, Links())
+
+            ' OK on an existing privilege's template saves its links again.
+            DoubleClickGridRow(frm.dgPrivilege, RowWith(frm.dgPrivilege.Rows, "PrivilegeDescription", "Viewer"))
+            frm.btnTemplateOk.PerformClick()
+            Assert.Equal({intMenus, intMenus, intMenus}, Links())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UncheckingAMenuInPermissionSetupTakesItOutOfThatPrivilegesMenu()
         Using frmHost As Form = ShowForm(New Form With {.Size = New Drawing.Size(1000, 800)}), frm As frmPermissionSetup = ShowChild(frmHost, New frmPermissionSetup(frmHost))
             DoubleClickGridRow(frm.dgPrivilege, RowWith(frm.dgPrivilege.Rows, "PrivilegeID", s_guidAdministrator))
