@@ -166,6 +166,24 @@ Public Class StartUpTests
     End Sub
 
     <Fact>
+    Public Sub TheStoredSplitterWidthsSurviveTheWindowsGrowingFromTheirDesignedSize()
+        Using cfg As New TestConfig
+            cfg.Store("MenuSize", "300")
+            cfg.Store("frmUserParent", "200")
+            cfg.Store("frmUserParent2", "700")
+            g_intUserParentSplitterSize1 = 0 : g_intUserParentSplitterSize2 = 0
+            ' A larger font scales each window up from its designed size, as a wider screen font does.
+            For Each frm As System.Windows.Forms.Form In {New frmParent, New frmUserParent}
+                frm.Font = New System.Drawing.Font(frm.Font.FontFamily, frm.Font.Size * 1.5F)
+                ShowForm(frm).Close()
+            Next
+
+            cfg.Load()
+            Assert.Equal({"300", "200", "700"}, {"MenuSize", "frmUserParent", "frmUserParent2"}.Select(Function(strKey) clsAppConfigSettings.ReadSetting(strKey)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReconcileOpensTheReconcileErrorsWhenThereAreAny()
         Using cfg As New TestConfig, frm As frmParent = ShowForm(New frmParent)
             clstErrorLog.Insert(Now, clstTransactions.Insert(Now, clstTransactionType.GetID("Start Shift"), False, Now, "", False, New Guid("91000000-0000-0000-0000-000000000001")), "No end shift found for period", True)
