@@ -453,7 +453,7 @@ Module mdlTimeAndAttendance
 
                         'Deactivate broken transaction
                         objSqlParameter(0) = New SqlParameter("@TransactionIsActive", False)
-                        clstTransactions.Update(CType(dsTransactions.Tables(0).Rows(intOne - 1).Item("TransactionID"), Guid), objSqlParameter)
+                        clstTransactions.Update(guidStartShift, objSqlParameter)
 
                         'Set return value to start checking from the beginning as the error was on the first cycle
                         ProcessTransaction = False
@@ -482,7 +482,7 @@ Module mdlTimeAndAttendance
 
                         'Deactivate broken transaction
                         objSqlParameter(0) = New SqlParameter("@TransactionIsActive", False)
-                        clstTransactions.Update(CType(dsTransactions.Tables(0).Rows(intOne - 1).Item("TransactionID"), Guid), objSqlParameter)
+                        clstTransactions.Update(guidStartShift, objSqlParameter)
 
                         'Set return value to start checking from the beginning as the error was on the first cycle
                         ProcessTransaction = False

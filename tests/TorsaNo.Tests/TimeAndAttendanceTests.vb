@@ -66,6 +66,25 @@ Public Class TimeAndAttendanceTests
     End Sub
 
     <Fact>
+    Public Sub ReconcileLogsAShiftWithABreakAndNoEndOnceAndDeactivatesItsStartShift()
+        Dim guidContactID As Guid = NewContact("Customer")
+        GivePaymentType(guidContactID, 8D)
+        Dim dtDay As Date = Today.AddDays(-3)
+        Clock(guidContactID, "Start Shift", dtDay.AddHours(8))
+        Clock(guidContactID, "Start Break", dtDay.AddHours(10))
+        Clock(guidContactID, "End Break", dtDay.AddHours(10.5))
+        Clock(guidContactID, "Start Shift", dtDay.AddDays(1).AddHours(8))
+        Clock(guidContactID, "End Shift", dtDay.AddDays(1).AddHours(16))
+
+        TimeSheetReconcile()
+
+        Assert.Equal({"Start Shift: No end shift found for period"}, ErrorsOf(guidContactID))
+        Assert.Equal(0, clstTransactions.GetDataSet(guidContactID, dtDay, dtDay.AddDays(1), True).Tables(0).Rows.Count)
+        Dim drTimeSheet As DataRow = Assert.Single(clstTimeSheet.GetDataSetWeeklyView(guidContactID, dtDay).Tables(0).Rows)
+        Assert.Equal(480, CInt(drTimeSheet("TimeSheetShiftTotal")))
+    End Sub
+
+    <Fact>
     Public Sub ReconcileLeavesAnOpenShiftWithABreakAlone()
         Dim guidContactID As Guid = NewContact("Customer")
         Clock(guidContactID, "Start Shift", Now.AddHours(-2))
