@@ -46,8 +46,8 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQLEXPRESS;Initial Catalog=CyrofenWarehouseSuite;Persist Se"& _ 
-            "curity Info=True;User ID=sa;Password=<password>"),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQLEXPRESS;Initial Catalog=CyrofenWarehouseSuite;Integrated Se"& _ 
+            "curity=True"),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString)>  _
         Public ReadOnly Property CyrofenWarehouseSuiteConnectionString() As String
             Get
@@ -67,8 +67,8 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQLEXPRESS;Initial Catalog=CyrofenSolutionSuite;Persist Se"& _ 
-            "curity Info=True;User ID=sa;Password=<password>"),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQLEXPRESS;Initial Catalog=CyrofenSolutionSuite;Integrated Se"& _ 
+            "curity=True"),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString)>  _
         Public ReadOnly Property CyrofenSolutionSuiteConnectionString() As String
             Get
