@@ -19,8 +19,8 @@ Public Class clsAppConfigSettings
     ''' </summary>
     '''
     Public Shared Function ReadSetting(ByVal key As String) As String
-        ' Values come from the configuration the process has already loaded, not from a fresh read
-        ' of the file on disk.
+        ' Values come from the configuration the process has loaded, which WriteSetting refreshes
+        ' after each save.
         Return ConfigurationManager.AppSettings(key)
     End Function
 
@@ -65,6 +65,7 @@ Public Class clsAppConfigSettings
 
             ' save the document
             doc.Save(getConfigFilePath)
+            ConfigurationManager.RefreshSection("appSettings")
         Catch
             Throw
         Finally
@@ -301,6 +302,12 @@ Public Class clsAppConfigSettings
             fs.Close()
 
         Catch ex As Exception
+            If fs IsNot Nothing Then
+                Try
+                    fs.Dispose()
+                Catch
+                End Try
+            End If
             ' Failures are shown instead of rethrown, so callers' own catch blocks never fail
             ' here.
             MessageBox.Show("WriteToLogFile - " & ex.Message)
