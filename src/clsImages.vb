@@ -10,7 +10,7 @@ Public Class clsImages
         Dim bytBLOBData() As Byte = Nothing
         Dim fsImage As FileStream = Nothing
         Try
-            fsImage = New FileStream(strFileName, FileMode.Open)
+            fsImage = New FileStream(strFileName, FileMode.Open, FileAccess.Read)
 
             Dim fDetails As New FileInfo(strFileName)
 
@@ -52,7 +52,7 @@ Public Class clsImages
         Catch ex As Exception
             MessageBox.Show("GetImageFromByteArray :" & ex.Message)
         Finally
-            If m1 IsNot Nothing Then
+            If m1 IsNot Nothing AndAlso tempImage Is Nothing Then
                 m1.Close()
                 m1.Dispose()
             End If
