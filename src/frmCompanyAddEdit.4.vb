@@ -4,7 +4,8 @@ Partial Public Class frmCompanyAddEdit
     Inherits System.Windows.Forms.Form
 
 #Region " Variables "
-
+    Private m_lstDeletedAddressIDs As New List(Of Guid)
+    Private m_lstDeletedContactIDs As New List(Of Guid)
 #End Region
 
 #Region " Controls "
@@ -302,17 +303,22 @@ Partial Public Class frmCompanyAddEdit
     End Sub
 
     Private Sub dgAddress_AfterRowsDeleted(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgAddress.AfterRowsDeleted
-        ' Uses the ID captured in BeforeRowsDeleted, because the row is gone by the time this
-        ' handler runs. This removes the address from the database, not just from the grid.
-        clsxAddress.Delete(m_guidAddressID)
+        ' Uses the IDs captured in BeforeRowsDeleted, because the rows are gone by the time this
+        ' handler runs. This removes the addresses from the database, not just from the grid.
+        For Each guidAddressID As Guid In m_lstDeletedAddressIDs
+            clsxAddress.Delete(guidAddressID)
+        Next
+        m_lstDeletedAddressIDs.Clear()
         ' Nothing on a Guid gives Guid.Empty, which clears the captured ID.
         m_guidAddressID = Nothing
     End Sub
 
     Private Sub dgAddress_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles dgAddress.BeforeRowsDeleted
-        ' Only the active row's ID is kept. However many rows are selected, one database delete
-        ' runs for this event.
-        m_guidAddressID = dgAddress.ActiveRow.Cells("AddressID").Value
+        ' The ID of every row being deleted is kept, and one database delete runs for each.
+        m_lstDeletedAddressIDs.Clear()
+        For Each objRow As Infragistics.Win.UltraWinGrid.UltraGridRow In e.Rows
+            m_lstDeletedAddressIDs.Add(objRow.Cells("AddressID").Value)
+        Next
     End Sub
 
     Private Sub dgAddress_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles dgAddress.InitializeLayout
@@ -385,16 +391,22 @@ Partial Public Class frmCompanyAddEdit
     Private Sub dgContact_AfterRowsDeleted(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgContact.AfterRowsDeleted
         Dim objNewParams(0) As SqlParameter
 
-        objNewParams(0) = New SqlParameter("@ContactIsActive", False)
+        For Each guidContactID As Guid In m_lstDeletedContactIDs
+            objNewParams(0) = New SqlParameter("@ContactIsActive", False)
 
-        clsxContact.Update(m_guidContactID, objNewParams)
+            clsxContact.Update(guidContactID, objNewParams)
+        Next
+        m_lstDeletedContactIDs.Clear()
         m_guidContactID = Nothing
     End Sub
 
     Private Sub dgContact_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles dgContact.BeforeRowsDeleted
-        ' Captured here because the row no longer exists in AfterRowsDeleted. As with addresses,
-        ' only the active row's ID is kept.
-        m_guidContactID = dgContact.ActiveRow.Cells("ContactID").Value
+        ' Captured here because the rows no longer exist in AfterRowsDeleted. As with addresses,
+        ' the ID of every row being deleted is kept.
+        m_lstDeletedContactIDs.Clear()
+        For Each objRow As Infragistics.Win.UltraWinGrid.UltraGridRow In e.Rows
+            m_lstDeletedContactIDs.Add(objRow.Cells("ContactID").Value)
+        Next
     End Sub
 #End Region
 
