@@ -174,7 +174,9 @@ Partial Public Class frmCompanyAddEdit
                 dgAddress.ActiveRow.Cells("AddressModifiedDatetime").Value = _AddressModifiedDatetime
                 ugcpAddressModifiedDatetime.Update()
             Else
-                _AddressModifiedDatetime = Me.ugcpAddressModifiedDatetime.Text
+                _AddressModifiedDatetime = Now()
+                dgAddress.ActiveRow.Cells("AddressModifiedDatetime").Value = _AddressModifiedDatetime
+                ugcpAddressModifiedDatetime.Update()
             End If
 
             If String.IsNullOrEmpty(ugcpCompanyID.Text) Then
@@ -212,7 +214,10 @@ Partial Public Class frmCompanyAddEdit
                 clsxAddress.Update(_AddressID, _CompanyID, _AddressTypeID, _AddressLine1, _AddressLine2, _SuburbID, _PostCodeID, _StateID, _CountryID, _AddressCreatedDate, _AddressModifiedDatetime)
             End If
         Catch ex As Exception
-
+            ToolStripStatusLabel2.ForeColor = Color.Red
+            ToolStripStatusLabel2.Text = "   Error..." + ex.Message
+            dgEditAddress.Close(False)
+            Exit Sub
         End Try
 
 
@@ -257,6 +262,7 @@ Partial Public Class frmCompanyAddEdit
     End Sub
 
     Private Sub btnTemplateCancel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTemplateCancel1.Click
+        m_Picture = Nothing
         dgEditContact.Close(False)
     End Sub
     Private Sub btnTemplateOk1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTemplateOk1.Click
@@ -321,7 +327,11 @@ Partial Public Class frmCompanyAddEdit
             End If
             m_Picture = Nothing
         Catch ex As Exception
-
+            ToolStripStatusLabel2.ForeColor = Color.Red
+            ToolStripStatusLabel2.Text = "   Error..." + ex.Message
+            m_Picture = Nothing
+            dgEditContact.Close(False)
+            Exit Sub
         End Try
         dgEditContact.Close(True)
     End Sub
@@ -364,6 +374,8 @@ Partial Public Class frmCompanyAddEdit
                 If ds.Tables(0).Rows(0)("ContactPicture") IsNot DBNull.Value Then
                     m_Picture = ds.Tables(0).Rows(0)("ContactPicture")
                     pbIcon.Image = clsImages.GetImageFromByteArray(m_Picture)
+                Else
+                    m_Picture = Nothing
                 End If
                 btnAdditionalInfo.Enabled = True
             Else
