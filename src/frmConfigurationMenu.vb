@@ -16,6 +16,10 @@ Public Class frmConfigurationMenu
     ''' </summary>
     Private m_Picture() As Byte = Nothing
     ''' <summary>
+    ''' Item whose stored icon was last loaded into the item template; Guid.Empty when none is.
+    ''' </summary>
+    Private m_LoadedMenuID As Guid = Guid.Empty
+    ''' <summary>
     ''' Group number of the level-1 row that was last double-clicked, which selects the level-2
     ''' items.
     ''' </summary>
@@ -251,6 +255,10 @@ Public Class frmConfigurationMenu
 
     End Sub
 
+    Private Sub frmConfigurationMenu_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        m_frmParent = Nothing
+    End Sub
+
     Private Sub frmConfigurationMenu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         PopulatedgLevel1()
@@ -305,6 +313,7 @@ Public Class frmConfigurationMenu
     End Sub
 
     Private Sub btnTemplateCancel_Click_1(sender As Object, e As EventArgs) Handles btnTemplateCancel.Click
+        m_LoadedMenuID = Guid.Empty
         Me.dgEditItem.Close(False)
     End Sub
 
@@ -326,35 +335,39 @@ Public Class frmConfigurationMenu
 
             clsappMainMenu.Update(MainMenuID, MainMenuKey, MainMenuDescription, MainMenuGroup, MainMenuLevel, MainMenuOrder, m_Picture, MainMenuIsActive, True, True, True)
             m_Picture = Nothing
+            m_LoadedMenuID = Guid.Empty
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Return
         End Try
 
-        ' Close(True) keeps the row's edits in the grid. It runs whether or not the update above
+        ' Close(True) keeps the row's edits in the grid. It runs only after the update above
         ' succeeded.
         Me.dgEditItem.Close(True)
 
     End Sub
 
     ''' <summary>
-    ''' Runs when the item template is laid out and loads the stored icon for the row being edited.
-    ''' If the lookup does not return exactly one row, the picture is cleared, so saving writes no
-    ''' icon.
+    ''' Runs when the item template is laid out and loads the stored icon for the row being edited
+    ''' the first time it is laid out for that row. If the lookup does not return exactly one row,
+    ''' or the stored picture is null, the picture is cleared, so saving writes no icon.
     ''' </summary>
     Private Sub dgEdit_Layout(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles dgEditItem.Layout
 
         Try
 
             Dim MainMenuID As Guid = New Guid(Me.ugcpMainMenuID.Text)
+            If MainMenuID = m_LoadedMenuID Then Return
             Dim ds As DataSet = clsappMainMenu.GetRecord(MainMenuID)
 
-            If ds.Tables(0).Rows.Count = 1 Then
+            If ds.Tables(0).Rows.Count = 1 AndAlso Not IsDBNull(ds.Tables(0).Rows(0)("MainMenuPicture")) Then
                 m_Picture = ds.Tables(0).Rows(0)("MainMenuPicture")
                 Me.pbIcon.Image = clsImages.GetImageFromByteArray(Me.m_Picture)
             Else
                 m_Picture = Nothing
             End If
+            m_LoadedMenuID = MainMenuID
 
         Catch ex As Exception
 
@@ -387,7 +400,8 @@ Public Class frmConfigurationMenu
             m_Picture = Nothing
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Return
         End Try
 
         Me.dgEditHeader.Close(True)
