@@ -89,7 +89,7 @@ Public Class frmHolidayView
             g_dtPublicHolidayEnd = Nothing
             g_strPublicHolidayDescription = ""
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Holidays", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
