@@ -38,8 +38,9 @@ Public Class frmImportFromOldSystem
                 myConnection.Open()
 
                 Dim adapter As New SqlDataAdapter(myCommand)
-                ' Fill adds rows to the form-level DataSet, so its first table holds every row
-                ' loaded on this form so far.
+                ' The form-level DataSet is cleared before Fill, so its first table holds only the
+                ' rows from this load.
+                Me.m_dsContactOld.Clear()
                 adapter.Fill(Me.m_dsContactOld, "tTransactions")
                 myConnection.Close()
             End Using
@@ -81,9 +82,9 @@ Public Class frmImportFromOldSystem
         Dim mEmployerCompanyID As Guid = GetCompanyEmployerID()
         GetContacts()
         For i As Integer = 0 To m_dsContactOld.Tables(0).Rows.Count - 1 Step 1
-            ' CStr throws on a NULL code or name, which ends the import with earlier rows already
-            ' inserted. The note's timestamp follows the current culture's date format.
-            clsxContact.Insert(mEmployerCompanyID, Nothing, Nothing, CStr(m_dsContactOld.Tables(0).Rows(i)("ContactCode")), Nothing, CStr(m_dsContactOld.Tables(0).Rows(i)("ContactFirstName")), CStr(m_dsContactOld.Tables(0).Rows(i)("ContactInitials")), CStr(m_dsContactOld.Tables(0).Rows(i)("ContactLastName")), "", "", "", "", "Imported - " & CStr(Now), Nothing, Nothing, True)
+            ' A NULL code or name is imported as an empty string.
+            ' The note's timestamp follows the current culture's date format.
+            clsxContact.Insert(mEmployerCompanyID, Nothing, Nothing, Convert.ToString(m_dsContactOld.Tables(0).Rows(i)("ContactCode")), Nothing, Convert.ToString(m_dsContactOld.Tables(0).Rows(i)("ContactFirstName")), Convert.ToString(m_dsContactOld.Tables(0).Rows(i)("ContactInitials")), Convert.ToString(m_dsContactOld.Tables(0).Rows(i)("ContactLastName")), "", "", "", "", "Imported - " & CStr(Now), Nothing, Nothing, True)
         Next
 
     End Sub
