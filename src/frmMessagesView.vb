@@ -177,13 +177,13 @@ Public Class frmMessagesView
 
                 'Get and rehost the newly created message ID
                 guidMessageID = Guid.NewGuid()
+                'Perform the saving operation
+                clstMessage.Insert(guidMessageID, strMessageDescription, guidContactID, dtmMessageDateFrom, dtmMessageDateTo, blnMessageIsActive)
+
                 ' Writes the new key back into the row so later edits of it take the Update
                 ' branch.
                 Me.dgMessages.ActiveRow.Cells("MessageID").Value = guidMessageID
                 Me.ugcpMessageID.Update()
-
-                'Perform the saving operation
-                clstMessage.Insert(guidMessageID, strMessageDescription, guidContactID, dtmMessageDateFrom, dtmMessageDateTo, blnMessageIsActive)
 
             Else
 
@@ -194,6 +194,8 @@ Public Class frmMessagesView
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
 
         ' True commits the template values to the grid row.
