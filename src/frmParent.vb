@@ -37,8 +37,8 @@ Public Class frmParent
         Else
             g_intMainSplitterSize = clsAppConfigSettings.ReadSetting("MenuSize")
         End If
-        ' This runs on every resize, so the splitter goes back to the stored or default width each
-        ' time the window changes size.
+        ' This runs on every resize except minimizing, so the splitter goes back to the stored or
+        ' default width each time the window changes size.
         Me.SplitContainer1.SplitterDistance = g_intMainSplitterSize
     End Sub
 
@@ -50,6 +50,7 @@ Public Class frmParent
     End Sub
 
     Private Sub frmParent_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        If Me.WindowState = FormWindowState.Minimized Then Exit Sub
         ResizeSplitContainer()
     End Sub
 
@@ -141,7 +142,9 @@ Public Class frmParent
                     ' Rows with no picture get no image; the same bitmap serves the small and
                     ' large appearances.
                     If Not dtsMenu.Tables(0).Rows(iRow2).Item("MainMenuPicture") Is DBNull.Value Then
-                        Image = New Bitmap(clsImages.GetImageFromByteArray(dtsMenu.Tables(0).Rows(iRow2).Item("MainMenuPicture")))
+                        Using imgSource As System.Drawing.Image = clsImages.GetImageFromByteArray(dtsMenu.Tables(0).Rows(iRow2).Item("MainMenuPicture"))
+                            Image = New Bitmap(imgSource)
+                        End Using
                         oNewBtn.Settings.AppearancesSmall.Appearance.Image = Image
                         oNewBtn.Settings.AppearancesLarge.Appearance.Image = Image
                     End If
