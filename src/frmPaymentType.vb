@@ -45,7 +45,15 @@ Public Class frmPaymentType
                 g_intPaymentTypeSplitterSize = clsAppConfigSettings.ReadSetting("frmPaymentType")
             End If
         End If
-        SplitContainer1.SplitterDistance = g_intPaymentTypeSplitterSize
+        Try
+            SplitContainer1.SplitterDistance = g_intPaymentTypeSplitterSize
+        Catch ex As ArgumentException
+        Catch ex As InvalidOperationException
+        End Try
+    End Sub
+
+    Private Sub frmPaymentType_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        m_frmParent = Nothing
     End Sub
 
 
@@ -69,7 +77,8 @@ Public Class frmPaymentType
 
 #Region "Private Subs - dgPaymentType"
     ''' <summary>
-    ''' Returns True when some payment type already has exactly this description. Any failure
+    ''' Returns True when some other payment type (one whose ID differs from the template's ID)
+    ''' already has exactly this description. Any failure
     ''' returns False, which lets the save go ahead.
     ''' </summary>
     Private Function CheckDescription(ByVal strPaymentTypeDescription As String) As Boolean
@@ -85,7 +94,9 @@ Public Class frmPaymentType
                 End With
                 Dim drDescription As SqlDataReader = cmdDescription.ExecuteReader
                 While drDescription.Read
-                    Ret = True
+                    If String.IsNullOrEmpty(ugcpPaymentTypeID.Text) OrElse Not drDescription.GetGuid(0).Equals(New Guid(ugcpPaymentTypeID.Text)) Then
+                        Ret = True
+                    End If
                 End While
                 drDescription.Close()
                 cnDescription.Close()
@@ -197,7 +208,9 @@ Public Class frmPaymentType
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show("Error - " & ex.Message, "Error - Save Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.dgEditPaymentType.Close(False)
+            If dgPaymentType.ActiveRow IsNot Nothing Then dgPaymentType.ActiveRow.CancelUpdate()
         End Try
 
     End Sub
@@ -359,7 +372,7 @@ Public Class frmPaymentType
 
 
         Catch ex As Exception
-
+            MessageBox.Show("Error - " & ex.Message, "Error - Save Failed", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class

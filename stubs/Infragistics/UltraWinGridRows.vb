@@ -214,6 +214,11 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
+        ''' <summary>Drops the edits made since the row's template opened; a row being added is dropped by its template.</summary>
+        Public Sub CancelUpdate()
+            If Not m_blnIsAddRow Then m_DataRow.CancelEdit()
+        End Sub
+
         Friend Sub SetExpanded(ByVal blnExpanded As Boolean)
             m_blnExpanded = blnExpanded
         End Sub
