@@ -59,8 +59,8 @@ Public Class frmReconcileError
             dsCombine.Tables.Add(dsData.Tables(0).Copy)
             ' Contacts are the parent table and error rows the child, joined on ContactID. This
             ' order is what makes Bands(0) and Bands(1) in dg_InitializeLayout. If an error row's
-            ' ContactID has no matching contact, Relations.Add throws, and the empty Catch leaves
-            ' the grid showing its previous data.
+            ' ContactID has no matching contact, Relations.Add throws, and the Catch shows the
+            ' error and leaves the grid showing its previous data.
             Dim dr As DataRelation = New DataRelation("tErrorLog", dsCombine.Tables(0).Columns("ContactID"), dsCombine.Tables(1).Columns("ContactID"))
             dsCombine.Relations.Add(dr)
 
@@ -70,7 +70,7 @@ Public Class frmReconcileError
             dg.Rows.ExpandAll(True)
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -92,6 +92,7 @@ Public Class frmReconcileError
                 clstErrorLog.Update(guErrorLogID, New SqlClient.SqlParameter("@ErrorLogIsActive", False))
                 Populatedg()
             End If
+            frm.Dispose()
         ElseIf e.Cell.Value = "Cancel" Then
             Dim result As DialogResult = System.Windows.Forms.MessageBox.Show("Are you sure you want to cancel error?", "Removing Error", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             If result = DialogResult.Yes Then
