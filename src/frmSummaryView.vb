@@ -52,8 +52,12 @@ Public Class frmSummaryView
         End If
 
         ' The value must lie between Panel1MinSize and the container width less Panel2MinSize, or
-        ' the setter throws. Nothing here catches that.
-        Me.SplitContainer1.SplitterDistance = mdlDisplayVariables.g_intSummaryViewSplitterSize
+        ' the setter throws. In that case the current distance is kept.
+        Try
+            Me.SplitContainer1.SplitterDistance = mdlDisplayVariables.g_intSummaryViewSplitterSize
+        Catch ex As InvalidOperationException
+        Catch ex As ArgumentOutOfRangeException
+        End Try
 
         If clsAppConfigSettings.ReadSetting("SummaryViewSize2") = Nothing Then
             If mdlDisplayVariables.g_intSummaryViewSplitterSize2 = 0 Then
@@ -103,6 +107,11 @@ Public Class frmSummaryView
         Call clsAppConfigSettings.WriteSetting("SummaryViewSize", g_intSummaryViewSplitterSize)
         mdlDisplayVariables.g_intSummaryViewSplitterSize2 = Me.SplitContainer2.SplitterDistance
         Call clsAppConfigSettings.WriteSetting("SummaryViewSize2", g_intSummaryViewSplitterSize2)
+    End Sub
+
+    Private Sub frmSummaryView_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Clearing the WithEvents field removes the Resize handler from the parent.
+        m_frmParent = Nothing
     End Sub
 
     ''' <summary>
@@ -217,7 +226,7 @@ Public Class frmSummaryView
             Me.dgLiveData.DataSource = dstDataSet
             Me.dgLiveData.DataBind()
         Catch ex As Exception
-
+            MessageBox.Show("Unable to load on-shift staff: " & ex.Message, "Summary", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -284,8 +293,8 @@ Public Class frmSummaryView
             dstDataSet2.Tables.Add(dstDataSet1.Tables(0).Copy)
 
             ' With the default constraints, a duplicate ContactID among the contacts, or an error
-            ' whose contact is absent, makes Relations.Add throw. The grid then keeps its previous
-            ' data.
+            ' whose contact is absent, makes Relations.Add throw. The Catch shows the error and the
+            ' grid keeps its previous data.
             Dim relErrorLog As DataRelation = New DataRelation("tErrorLog", _
             dstDataSet2.Tables(0).Columns("ContactID"), dstDataSet2.Tables(1).Columns("ContactID"))
             'Add the relation to the DataSet.
@@ -297,7 +306,7 @@ Public Class frmSummaryView
             Me.dgErrors.Rows.ExpandAll(True)
 
         Catch ex As Exception
-
+            MessageBox.Show("Unable to load reconciliation errors: " & ex.Message, "Summary", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
