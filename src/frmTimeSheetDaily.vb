@@ -79,8 +79,8 @@ Public Class frmTimeSheetDaily
 
 
     ''' <summary>
-    ''' Reloads the grid for the selected day and name filter. Any failure is swallowed and the grid
-    ''' keeps whatever it showed before.
+    ''' Reloads the grid for the selected day and name filter. Any failure is reported to the user and
+    ''' the grid keeps whatever it showed before.
     ''' </summary>
     Private Sub Populatedg()
 
@@ -134,7 +134,7 @@ Public Class frmTimeSheetDaily
 
             dg.DataBind()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -216,6 +216,7 @@ Public Class frmTimeSheetDaily
 
 
         Try
+            If e.ReInitialize Then Exit Sub
             If chkViewHrMin.Checked = True Then
                 e.Row.Cells("TimeSheetShiftTotal").Value = FormatHoursMinutes(e.Row.Cells("TimeSheetShiftTotal").Value)
                 e.Row.Cells("TimeSheetNormalTime").Value = FormatHoursMinutes(e.Row.Cells("TimeSheetNormalTime").Value)
@@ -310,10 +311,10 @@ Public Class frmTimeSheetDaily
             ' Guid = Nothing gives Guid.Empty for both IDs.
             Dim TimeSheetID As Guid = Nothing
             Dim ContactID As Guid = Nothing
-            ' The formatted string is converted back to DateTime using the current culture. A
-            ' day-first culture is needed for the same date to be read back.
-            Dim dtStartTime As DateTime = Format(dtDateTime.Value, "dd/MM/yyyy 00:00:00")
-            Dim dtEndTime As DateTime = Format(dtDateTime.Value, "dd/MM/yyyy 23:59:59")
+            ' The bounds are taken directly from the selected date, so the current culture does
+            ' not affect them.
+            Dim dtStartTime As DateTime = dtDateTime.Value.Date
+            Dim dtEndTime As DateTime = dtDateTime.Value.Date.Add(New TimeSpan(23, 59, 59))
 
             Dim frm1 As New frmTimeSheetEdit(TimeSheetID, ContactID, dtStartTime, dtEndTime)
 
@@ -338,10 +339,10 @@ Public Class frmTimeSheetDaily
             ' leave a partial file there.
             UltraGridExcelExporter1.Export(dg, fileName)
         Catch ioExcp As IOException
-            ' An IOException, such as the file being open elsewhere, produces no message to the
-            ' user.
+            ' An IOException, such as the file being open elsewhere, is reported to the user.
             If ioExcp.Message.Contains("it is being used by another process.") Then
             End If
+            MsgBox(ioExcp.Message, MsgBoxStyle.OkOnly)
         Catch ex As Exception
             ' Handle generic exception. This is important because if the export fails part-way through,
             ' you are left with a stream of a corrupt Excel file. If this happens, the user may 

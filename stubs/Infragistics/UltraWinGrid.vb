@@ -98,6 +98,13 @@ Namespace Infragistics.Win.UltraWinGrid
         Friend Sub New(ByVal row As UltraGridRow)
             MyBase.New(row)
         End Sub
+
+        ''' <summary>Always False: InitializeRow is raised only for a row just made, never again for it.</summary>
+        Public ReadOnly Property ReInitialize() As Boolean
+            Get
+                Return False
+            End Get
+        End Property
     End Class
 
     Public Class RowEventArgs
