@@ -9,6 +9,7 @@ Public Class frmTimeSheetEdit
     Private m_dtStartShift As DateTime
     Private m_dtEndShift As DateTime
     Private m_intRowHighlight As Integer = -1
+    Private m_lstDeletedTransactionIDs As New List(Of Guid)
 
     Public Sub New(guidTimeSheetID As Guid, guidContactID As Guid, dtStartShift As DateTime, dtEndShift As DateTime)
         InitializeComponent()
@@ -101,22 +102,28 @@ Public Class frmTimeSheetEdit
     End Sub
 
     ''' <summary>
-    ''' Delete the transaction of the removed row
+    ''' Delete the transactions of the removed rows
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub dg_AfterRowsDeleted(sender As Object, e As EventArgs) Handles dg.AfterRowsDeleted
 
-        clstTransactions.Delete(m_guidTransactionID)
+        For Each guidDeletedID As Guid In m_lstDeletedTransactionIDs
+            clstTransactions.Delete(guidDeletedID)
+        Next
+        m_lstDeletedTransactionIDs.Clear()
         m_guidTransactionID = Nothing
 
     End Sub
 
     ''' <summary>
-    ''' Keeps the active row's ID before the grid removes the row. dg_AfterRowsDeleted deletes that
-    ''' transaction from the database and then clears the ID, so no stale row is painted blue.
+    ''' Keeps the IDs of the rows being removed before the grid removes them. dg_AfterRowsDeleted deletes
+    ''' those transactions from the database and then clears the highlighted ID, so no stale row is painted blue.
     ''' </summary>
     Private Sub dg_BeforeRowsDeleted(sender As Object, e As BeforeRowsDeletedEventArgs) Handles dg.BeforeRowsDeleted
-        m_guidTransactionID = dg.ActiveRow.Cells("TransactionID").Value
+        m_lstDeletedTransactionIDs.Clear()
+        For Each deletedRow As UltraGridRow In e.Rows
+            m_lstDeletedTransactionIDs.Add(deletedRow.Cells("TransactionID").Value)
+        Next
     End Sub
 
 
@@ -248,6 +255,7 @@ Public Class frmTimeSheetEdit
             dtDate.Value = ugcpTransactionDateTime.Text
             dtTime.Value = ugcpTransactionDateTime.Text
         End If
+        m_Onload = False
 
     End Sub
 
@@ -259,7 +267,7 @@ Public Class frmTimeSheetEdit
     ''' Saves the template row straight to the database, then reloads the grid. If TransactionID is
     ''' empty, a new transaction is inserted. Otherwise only the date-time, type and comment are
     ''' updated. Any exception, such as an empty transaction type, which New Guid cannot parse,
-    ''' closes the template and discards the edit without a message.
+    ''' shows a message, closes the template and discards the edit.
     ''' </summary>
     Private Sub btnTemplateOk_Click(sender As Object, e As EventArgs) Handles btnTemplateOk.Click
         Try
@@ -298,7 +306,7 @@ Public Class frmTimeSheetEdit
                 ugcpTransactionID.Update()
 
                 'Combine the selected date and time
-                dtTransactionDateTime = Format(dtDate.Value, "dd/MM/yyyy") & " " & Format(dtTime.Value, "HH:mm:00")
+                dtTransactionDateTime = CDate(dtDate.Value).Date.AddHours(CDate(dtTime.Value).Hour).AddMinutes(CDate(dtTime.Value).Minute)
                 dg.ActiveRow.Cells("TransactionDateTime").Value = dtTransactionDateTime
                 ugcpTransactionDateTime.Update()
 
@@ -350,7 +358,7 @@ Public Class frmTimeSheetEdit
                 guidTransactionID = New Guid(ugcpTransactionID.Text)
 
                 'If the date is changed get the new value of the date else retrieve the old date
-                dtTransactionDateTime = Format(dtDate.Value, "dd/MM/yyyy") & " " & Format(dtTime.Value, "HH:mm:00")
+                dtTransactionDateTime = CDate(dtDate.Value).Date.AddHours(CDate(dtTime.Value).Hour).AddMinutes(CDate(dtTime.Value).Minute)
                 dg.ActiveRow.Cells("TransactionDateTime").Value = dtTransactionDateTime
                 ugcpTransactionDateTime.Update()
 
@@ -389,7 +397,9 @@ Public Class frmTimeSheetEdit
             Populatedg(m_dtStartShift, m_dtEndShift)
 
         Catch ex As Exception
+            MessageBox.Show("The transaction could not be saved. " & ex.Message, "Error - transaction not saved", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             dgEdit.Close(False)
+            If dg.ActiveRow IsNot Nothing Then dg.ActiveRow.CancelUpdate()
         End Try
 
     End Sub
