@@ -92,14 +92,16 @@ Public Class frmUsersView
             PrivilegeID = New Guid(Me.ugcpPrivilegeID.Text)
             If String.IsNullOrEmpty(ugcpUserID.Text) Then
                 UserID = Guid.NewGuid()
+                clsxUsers.Insert(UserID, UserName, UserPassword, PrivilegeID, UserIsActive)
                 Me.dg.ActiveRow.Cells("UserID").Value = UserID
                 Me.ugcpUserID.Update()
-                clsxUsers.Insert(UserID, UserName, UserPassword, PrivilegeID, UserIsActive)
             Else
                 UserID = New Guid(Me.ugcpUserID.Text)
                 clsxUsers.Update(UserID, UserName, UserPassword, PrivilegeID, UserIsActive)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Return
         End Try
         Me.dgEdit.Close(True)
     End Sub
