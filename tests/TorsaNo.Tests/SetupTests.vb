@@ -26,7 +26,7 @@ Public Class SetupTests
     Public Sub APaymentTypeWithDayHoursAddedHereDrivesTheReconcileTiers()
         Dim dtDay As Date = Today.AddDays(-2)
         ' The form stores its splitter size in the program's settings; TestConfig puts them back.
-        Using cfg As New TestConfig, frmHost As Form = ShowForm(New Form), frm As frmPaymentType = ShowChild(frmHost, New frmPaymentType(frmHost))
+        Using cfg As New TestConfig, frmHost As Form = ShowForm(New Form With {.Size = New Drawing.Size(1000, 800)}), frm As frmPaymentType = ShowChild(frmHost, New frmPaymentType(frmHost))
             OpenNewRow(frm.dgPaymentType)
             frm.ugcpPaymentTypeDescription.Text = "Casual"
             frm.btnTemplateOk.PerformClick()
