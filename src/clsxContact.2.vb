@@ -135,14 +135,14 @@ Partial Friend NotInheritable Class clsxContact
                     Else
                         scCommand.Parameters.Add("@SalutationID", SqlDbType.UniqueIdentifier).Value = guidSalutationID
                     End If
-                    scCommand.Parameters.Add("@ContactFirstName", SqlDbType.VarChar).Value = strContactFirstName
-                    scCommand.Parameters.Add("@ContactInitials", SqlDbType.VarChar).Value = strContactInitials
-                    scCommand.Parameters.Add("@ContactLastName", SqlDbType.VarChar).Value = strContactLastName
-                    scCommand.Parameters.Add("@ContactPhone", SqlDbType.VarChar).Value = strContactPhone
-                    scCommand.Parameters.Add("@ContactMobile", SqlDbType.VarChar).Value = strContactMobile
-                    scCommand.Parameters.Add("@ContactFax", SqlDbType.VarChar).Value = strContactFax
-                    scCommand.Parameters.Add("@ContactEmail", SqlDbType.VarChar).Value = strContactEmail
-                    scCommand.Parameters.Add("@ContactNote", SqlDbType.VarChar).Value = strContactNote
+                    scCommand.Parameters.Add("@ContactFirstName", SqlDbType.VarChar).Value = If(CObj(strContactFirstName), System.DBNull.Value)
+                    scCommand.Parameters.Add("@ContactInitials", SqlDbType.VarChar).Value = If(CObj(strContactInitials), System.DBNull.Value)
+                    scCommand.Parameters.Add("@ContactLastName", SqlDbType.VarChar).Value = If(CObj(strContactLastName), System.DBNull.Value)
+                    scCommand.Parameters.Add("@ContactPhone", SqlDbType.VarChar).Value = If(CObj(strContactPhone), System.DBNull.Value)
+                    scCommand.Parameters.Add("@ContactMobile", SqlDbType.VarChar).Value = If(CObj(strContactMobile), System.DBNull.Value)
+                    scCommand.Parameters.Add("@ContactFax", SqlDbType.VarChar).Value = If(CObj(strContactFax), System.DBNull.Value)
+                    scCommand.Parameters.Add("@ContactEmail", SqlDbType.VarChar).Value = If(CObj(strContactEmail), System.DBNull.Value)
+                    scCommand.Parameters.Add("@ContactNote", SqlDbType.VarChar).Value = If(CObj(strContactNote), System.DBNull.Value)
                     If abytContactPicture Is Nothing Then
                         scCommand.Parameters.Add("@ContactPicture", SqlDbType.Image).Value = DBNull.Value
                     Else

@@ -292,14 +292,14 @@ Partial Friend NotInheritable Class clsxContact
                     Else
                         cmdToExecute.Parameters.Add("@SalutationID", SqlDbType.UniqueIdentifier).Value = guidSalutationID
                     End If
-                    cmdToExecute.Parameters.Add("@ContactFirstName", SqlDbType.VarChar).Value = strContactFirstName
-                    cmdToExecute.Parameters.Add("@ContactInitials", SqlDbType.VarChar).Value = strContactInitials
-                    cmdToExecute.Parameters.Add("@ContactLastName", SqlDbType.VarChar).Value = strContactLastName
-                    cmdToExecute.Parameters.Add("@ContactPhone", SqlDbType.VarChar).Value = strContactPhone
-                    cmdToExecute.Parameters.Add("@ContactMobile", SqlDbType.VarChar).Value = strContactMobile
-                    cmdToExecute.Parameters.Add("@ContactFax", SqlDbType.VarChar).Value = strContactFax
-                    cmdToExecute.Parameters.Add("@ContactEmail", SqlDbType.VarChar).Value = strContactEmail
-                    cmdToExecute.Parameters.Add("@ContactNote", SqlDbType.VarChar).Value = strContactNote
+                    cmdToExecute.Parameters.Add("@ContactFirstName", SqlDbType.VarChar).Value = If(CObj(strContactFirstName), System.DBNull.Value)
+                    cmdToExecute.Parameters.Add("@ContactInitials", SqlDbType.VarChar).Value = If(CObj(strContactInitials), System.DBNull.Value)
+                    cmdToExecute.Parameters.Add("@ContactLastName", SqlDbType.VarChar).Value = If(CObj(strContactLastName), System.DBNull.Value)
+                    cmdToExecute.Parameters.Add("@ContactPhone", SqlDbType.VarChar).Value = If(CObj(strContactPhone), System.DBNull.Value)
+                    cmdToExecute.Parameters.Add("@ContactMobile", SqlDbType.VarChar).Value = If(CObj(strContactMobile), System.DBNull.Value)
+                    cmdToExecute.Parameters.Add("@ContactFax", SqlDbType.VarChar).Value = If(CObj(strContactFax), System.DBNull.Value)
+                    cmdToExecute.Parameters.Add("@ContactEmail", SqlDbType.VarChar).Value = If(CObj(strContactEmail), System.DBNull.Value)
+                    cmdToExecute.Parameters.Add("@ContactNote", SqlDbType.VarChar).Value = If(CObj(strContactNote), System.DBNull.Value)
                     If abytContactPicture Is Nothing Then
                         cmdToExecute.Parameters.Add("@ContactPicture", SqlDbType.Image).Value = System.DBNull.Value
                     Else
