@@ -110,6 +110,10 @@ Public Class frmCompanyParent
 
 #Region " Manage Form "
 
+    Private Sub frmCompanyParent_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        m_frmParent = Nothing
+    End Sub
+
     Private Sub m_frmParent_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_frmParent.Resize
         ResizeSplitContainer()
     End Sub

@@ -48,6 +48,10 @@ Public Class frmMessagesView
 
     End Sub
 
+    Private Sub frmMessagesView_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        m_frmParent = Nothing
+    End Sub
+
     Private Sub m_frmParent_Resize(sender As Object, e As System.EventArgs) Handles m_frmParent.Resize
 
         Call ResizeSplitContainer()

@@ -49,6 +49,10 @@ Public Class frmPermissionSetup
     End Sub
 
 
+    Private Sub frmPermissionSetup_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        m_frmParent = Nothing
+    End Sub
+
     ''' <summary>
     ''' Fires only because m_frmParent is declared WithEvents and the constructor replaces it with
     ''' the caller's form.

@@ -40,6 +40,10 @@ Public Class frmTimeSheetWeekly
     Private Sub frmParent_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         ResizeSplitContainer()
     End Sub
+    Private Sub frmTimeSheetWeekly_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        m_frmParent = Nothing
+    End Sub
+
     Private Sub m_frmParent_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_frmParent.Resize
         ResizeSplitContainer()
     End Sub

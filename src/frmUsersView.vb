@@ -21,6 +21,10 @@ Public Class frmUsersView
         'Resize the splitter bar
         Call ResizeSplitContainer()
     End Sub
+    Private Sub frmUsersView_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        m_frmParent = Nothing
+    End Sub
+
     Private Sub m_frmParent_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_frmParent.Resize
         'Resize the splitter bar
         Call ResizeSplitContainer()
