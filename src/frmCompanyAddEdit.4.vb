@@ -43,7 +43,11 @@ Partial Public Class frmCompanyAddEdit
             End If
         End If
 
-        Me.SplitContainer1.SplitterDistance = g_intCompanyAddEditSplitterSize
+        Try
+            Me.SplitContainer1.SplitterDistance = g_intCompanyAddEditSplitterSize
+        Catch ex As ArgumentException
+        Catch ex As InvalidOperationException
+        End Try
     End Sub
 
     ''' <summary>

@@ -56,7 +56,11 @@ Public Class frmCompanyParent
         End If
 
         ' Set splitter distance
-        SplitContainer1.SplitterDistance = g_intCompanyParentSplitterSize1
+        Try
+            SplitContainer1.SplitterDistance = g_intCompanyParentSplitterSize1
+        Catch ex As ArgumentException
+        Catch ex As InvalidOperationException
+        End Try
 
         ' Get setup value
         If clsAppConfigSettings.ReadSetting("CompanyParentSize2") = Nothing Then
@@ -79,7 +83,11 @@ Public Class frmCompanyParent
         End If
 
         ' Set splitter distance
-        SplitContainer2.SplitterDistance = g_intCompanyParentSplitterSize2
+        Try
+            SplitContainer2.SplitterDistance = g_intCompanyParentSplitterSize2
+        Catch ex As ArgumentException
+        Catch ex As InvalidOperationException
+        End Try
 
     End Sub
 

@@ -85,7 +85,11 @@ Public Class frmSummaryView
             End If
         End If
 
-        Me.SplitContainer2.SplitterDistance = mdlDisplayVariables.g_intSummaryViewSplitterSize2
+        Try
+            Me.SplitContainer2.SplitterDistance = mdlDisplayVariables.g_intSummaryViewSplitterSize2
+        Catch ex As InvalidOperationException
+        Catch ex As ArgumentOutOfRangeException
+        End Try
 
 
     End Sub

@@ -49,7 +49,11 @@ Public Class frmTimeSheetDaily
                 g_intTimeSheetDailySplitterSize = clsAppConfigSettings.ReadSetting("frmTimeSheetDaily")
             End If
         End If
-        Me.SplitContainer1.SplitterDistance = g_intTimeSheetDailySplitterSize
+        Try
+            Me.SplitContainer1.SplitterDistance = g_intTimeSheetDailySplitterSize
+        Catch ex As ArgumentException
+        Catch ex As InvalidOperationException
+        End Try
 
     End Sub
 

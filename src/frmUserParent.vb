@@ -80,7 +80,11 @@ Public Class frmUserParent
             End If
 
         End If
-        SplitContainer1.SplitterDistance = g_intUserParentSplitterSize1
+        Try
+            SplitContainer1.SplitterDistance = g_intUserParentSplitterSize1
+        Catch ex As ArgumentException
+        Catch ex As InvalidOperationException
+        End Try
 
         ' The second splitter defaults to three quarters of the form width, so 1008 pixels gives
         ' 756.
@@ -107,7 +111,11 @@ Public Class frmUserParent
             End If
 
         End If
-        SplitContainer2.SplitterDistance = g_intUserParentSplitterSize2
+        Try
+            SplitContainer2.SplitterDistance = g_intUserParentSplitterSize2
+        Catch ex As ArgumentException
+        Catch ex As InvalidOperationException
+        End Try
 
     End Sub
 
