@@ -161,6 +161,7 @@ Public Class frmCompanyParent
             ' designer's xCompany band has to be attached again.
             dg.DisplayLayout.Bands(0).RowEditTemplate = dgEdit
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -322,9 +323,10 @@ Public Class frmCompanyParent
                                 dteCompanyCreatedDate, _
                                 dteCompanyModifiedDate)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Return
         End Try
-        ' Runs after the Try block, so the template closes and keeps the grid edits even when
-        ' parsing or the update threw.
+        ' Runs only after the update succeeded, so the grid keeps only edits that were saved.
         Me.dgEdit.Close(True)
     End Sub
 

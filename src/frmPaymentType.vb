@@ -276,6 +276,7 @@ Public Class frmPaymentType
             ' *** at this stage must be last line
             dg.DisplayLayout.Bands(0).RowEditTemplate = dgEditDetails
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub

@@ -469,7 +469,7 @@ Public Class frmPermissionSetup
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

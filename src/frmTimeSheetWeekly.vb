@@ -157,7 +157,7 @@ Public Class frmTimeSheetWeekly
             dg.DataSource = dsmain
             dg.DataBind()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
