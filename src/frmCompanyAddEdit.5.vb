@@ -263,6 +263,7 @@ Partial Public Class frmCompanyAddEdit
 
     Private Sub btnTemplateCancel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTemplateCancel1.Click
         m_Picture = Nothing
+        m_guidLoadedContactID = Nothing
         dgEditContact.Close(False)
     End Sub
     Private Sub btnTemplateOk1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTemplateOk1.Click
@@ -326,10 +327,12 @@ Partial Public Class frmCompanyAddEdit
                 clsxContact.Update(_ContactID, _CompanyID, _DepartmentID, _PositionID, _ContactCode, _SalutationID, _ContactFirstName, _ContactInitials, _ContactLastName, _ContactPhone, _ContactMobile, _ContactFax, _ContactEmail, _ContactNote, _ContactPicture, _AddressID, _ContactIsActive)
             End If
             m_Picture = Nothing
+            m_guidLoadedContactID = Nothing
         Catch ex As Exception
             ToolStripStatusLabel2.ForeColor = Color.Red
             ToolStripStatusLabel2.Text = "   Error..." + ex.Message
             m_Picture = Nothing
+            m_guidLoadedContactID = Nothing
             dgEditContact.Close(False)
             Exit Sub
         End Try
@@ -365,6 +368,8 @@ Partial Public Class frmCompanyAddEdit
         Dim sID As System.Guid
         Try
             sID = New System.Guid(Me.ugcpContactID.Text)
+            ' A later layout of the same contact keeps a picture chosen with Browse.
+            If sID = m_guidLoadedContactID Then Return
             ds = clsxContact.GetRecord(sID)
             ' Only a contact already in the database (exactly one row) can open additional info,
             ' because that form is keyed by the contact ID.
@@ -382,6 +387,7 @@ Partial Public Class frmCompanyAddEdit
                 btnAdditionalInfo.Enabled = False
                 m_Picture = Nothing
             End If
+            m_guidLoadedContactID = sID
         Catch ex As Exception
 
         End Try

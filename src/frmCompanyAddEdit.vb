@@ -109,6 +109,10 @@ Partial Public Class frmCompanyAddEdit
     ''' before reading Length or saving it.
     ''' </summary>
     Private m_Picture() As Byte
+    ''' <summary>
+    ''' Contact whose stored picture was last loaded into the contact template; Guid.Empty when none is.
+    ''' </summary>
+    Private m_guidLoadedContactID As Guid
 
 #End Region
 
