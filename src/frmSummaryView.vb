@@ -333,6 +333,7 @@ Public Class frmSummaryView
                 ' Reloading resets every Selected flag to False.
                 Call PopulatedgErrors(False)
             End If
+            frmForm.Dispose()
         ElseIf e.Cell.Value = "Cancel" Then
 
             Dim result As DialogResult = MessageBox.Show("Are you sure you want to cancel error?", "Removing Error", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)

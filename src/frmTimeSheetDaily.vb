@@ -305,6 +305,7 @@ Public Class frmTimeSheetDaily
             Dim frm1 As New frmTimeSheetEdit(TimeSheetID, ContactID, dtStartTime, dtEndTime)
 
             frm1.ShowDialog()
+            frm1.Dispose()
             ' The grid is reloaded after the dialog closes whatever the dialog result, so edits
             ' show immediately.
             Populatedg()
@@ -327,6 +328,7 @@ Public Class frmTimeSheetDaily
             Dim frm1 As New frmTimeSheetEdit(TimeSheetID, ContactID, dtStartTime, dtEndTime)
 
             frm1.ShowDialog()
+            frm1.Dispose()
             Populatedg()
         Catch ex As Exception
 
