@@ -455,7 +455,7 @@ Public Class frmUserParent
 
         ' Formatting to minutes and parsing back drops the seconds, so 14:37:52 is recorded as
         ' 14:37.
-        dtDate = CDate(Format(Now(), "dd/MM/yyyy HH:mm"))
+        dtDate = CDate(Format(Now(), "yyyy-MM-dd HH:mm"))
 
         ' The keypad is the default next form; only the short-day path below changes it.
         m_Form = FormType.Key_Board
@@ -512,7 +512,7 @@ Public Class frmUserParent
     Private Sub Break(ByVal acBreak As m_action)
 
         Dim guidTransactionType As System.Guid
-        Dim dtDate As Date = CDate(Format(Now(), "dd/MM/yyyy HH:mm"))
+        Dim dtDate As Date = CDate(Format(Now(), "yyyy-MM-dd HH:mm"))
 
         m_Form = FormType.Key_Board
 
@@ -540,7 +540,7 @@ Public Class frmUserParent
     Private Sub Job(ByVal acJob As m_action)
 
         Dim guidTransactionType As System.Guid
-        Dim dtDate As Date = CDate(Format(Now(), "dd/MM/yyyy HH:mm"))
+        Dim dtDate As Date = CDate(Format(Now(), "yyyy-MM-dd HH:mm"))
 
         Select Case acJob
 
