@@ -138,9 +138,35 @@ Public Class CompanyTests
     End Sub
 
     <Fact>
+    Public Sub DeletingTwoSelectedContactsDeactivatesBoth()
+        Dim guidEmployerTypeID As Guid = clsxCompanyType.GetID("Employer")
+        Dim guidEmployerID As Guid = clsxCompany.GetDataSet().Tables(0).Rows.Cast(Of DataRow)().Single(Function(dr) guidEmployerTypeID.Equals(dr("CompanyTypeID")))("CompanyID")
+        clsxContact.Insert(guidEmployerID, Nothing, Nothing, "5002", Nothing, "John", "", "Doe", "", "", "", "", "", Nothing, Nothing, True)
+        Using cfg As New TestConfig, frm As frmCompanyAddEdit = ShowForm(New frmCompanyAddEdit(guidEmployerID, guidEmployerTypeID))
+            SelectTab(frm, 2)
+            Dim dgv As DataGridView = frm.dgContact.Controls.OfType(Of DataGridView)().First()
+            For Each dgvRow As DataGridViewRow In dgv.Rows
+                dgvRow.Selected = TypeOf dgvRow.Tag Is Infragistics.Win.UltraWinGrid.UltraGridRow
+            Next
+            AnswerNextMessageBox("Yes")
+            ' The Delete key.
+            GetType(DataGridView).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {New Message, Keys.Delete})
+            Pump()
+        End Using
+
+        Assert.Empty(clsxContact.GetDataSet(guidEmployerID, "", True).Tables(0).Rows)
+    End Sub
+
+    <Fact>
     Public Sub TheImportBringsTheOldSystemsActiveContactsInUnderTheEmployer()
         Using cfg As New TestConfig
-            cfg.Store("ConnectionStringOld", MakeDatabase("OldSystem"))
+            Dim strOld As String = MakeDatabase("OldSystem")
+            ' Mary has no initials in the old system.
+            Using cnnOld As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(DatabaseFolder, "OldSystem.db")), cmdNoInitials As New Mono.Data.Sqlite.SqliteCommand("UPDATE xContacts SET ContactInitials = NULL WHERE ContactCode = '2002'", cnnOld)
+                cnnOld.Open()
+                cmdNoInitials.ExecuteNonQuery()
+            End Using
+            cfg.Store("ConnectionStringOld", strOld)
             Using frm As frmImportFromOldSystem = ShowForm(New frmImportFromOldSystem)
                 frm.btnImportContacts.PerformClick()
             End Using

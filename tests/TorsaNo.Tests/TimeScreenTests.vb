@@ -158,6 +158,27 @@ Public Class TimeScreenTests
     End Sub
 
     <Fact>
+    Public Sub TimeSheetEditInAddModeTakesATransactionForThePickedContact()
+        ' As Daily's Add opens it: no contact, the whole chosen day.
+        Dim dtDay As Date = Today.AddDays(-1)
+        Using frm As frmTimeSheetEdit = ShowForm(New frmTimeSheetEdit(Nothing, Nothing, dtDay, dtDay.Add(New TimeSpan(23, 59, 59))))
+            frm.cmbContact.Value = s_guidJane
+            Pump()
+            ClickGridCell(frm.dg, 0)
+            frm.dg.OpenTemplate(frm.dg.ActiveRow)
+            Pump()
+            frm.dtTime.Value = dtDay.AddHours(8)
+            Dim cboType As ComboBox = frm.ugcpTransactionTypeID.Controls.OfType(Of ComboBox)().First()
+            cboType.SelectedIndex = cboType.FindStringExact("Start Shift")
+            frm.btnTemplateOk.PerformClick()
+            Pump()
+        End Using
+
+        Dim drTransaction As DataRow = clstTransactions.GetDataSet(s_guidJane, dtDay, dtDay.AddDays(1), False).Tables(0).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal(dtDay.AddHours(8), CDate(drTransaction("TransactionDateTime")))
+    End Sub
+
+    <Fact>
     Public Sub TimeSheetEditOkOnTwoStartShiftsChangesNothingAndMarksTheSecond()
         Dim dtStart As Date = Today.AddDays(-1).AddHours(8)
         Clock("Start Shift", dtStart, False)
