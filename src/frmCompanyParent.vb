@@ -110,7 +110,7 @@ Public Class frmCompanyParent
     ''' Both this form's resize and the parent's resize re-apply the stored distances. A splitter
     ''' dragged since the last close snaps back on the next resize.
     ''' </summary>
-    Private Sub frmParent_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmCompanyParent_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ResizeSplitContainer()
     End Sub
 

@@ -30,7 +30,7 @@ Public Class frmConfigurationMenu
 
     Private Sub ResizeSplitContainer()
 
-        Const varAurealRatio As Double = 0.3
+        Const dblSplitterRatio As Double = 0.3
         Dim FormHeight As Integer
         Dim FormWidth As Integer
 
@@ -42,10 +42,10 @@ Public Class frmConfigurationMenu
 
         ' The splitter follows the parent form's height, not this form's; for example, a parent
         ' 1000 pixels high gives a top pane of 300 pixels.
-        Me.SplitContainer1.SplitterDistance = CInt(FormHeight * varAurealRatio)
+        Me.SplitContainer1.SplitterDistance = CInt(FormHeight * dblSplitterRatio)
     End Sub
 
-    Private Sub frmParent_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
+    Private Sub frmConfigurationMenu_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
 
         ResizeSplitContainer()
 

@@ -21,7 +21,7 @@ Public Class frmHolidayView
         SplitContainer1.SplitterDistance = intFormHeight * 0.2
     End Sub
 
-    Private Sub frmParent_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmHolidayView_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ResizeSplitContainer()
     End Sub
 
@@ -41,7 +41,7 @@ Public Class frmHolidayView
         Next
     End Sub
 
-    Private Sub frmSummaryView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHolidayView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         calMonthCalendar.CalendarLook.HolidayAppearance.ForeColor = Color.Red
         calMonthCalendar.CalendarLook.HolidayAppearance.FontData.SizeInPoints = 20
         PopulateCalendar()

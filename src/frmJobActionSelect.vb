@@ -26,7 +26,7 @@ Public Class frmJobActionSelect
     End Sub
 
 
-    Private Sub frmActionSelect_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmJobActionSelect_Load(sender As Object, e As EventArgs) Handles Me.Load
 
 
     End Sub

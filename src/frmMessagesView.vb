@@ -42,7 +42,7 @@ Public Class frmMessagesView
 
     End Sub
 
-    Private Sub frmParent_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmMessagesView_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
 
         Call ResizeSplitContainer()
 

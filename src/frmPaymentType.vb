@@ -63,7 +63,7 @@ Public Class frmPaymentType
         clsAppConfigSettings.WriteSetting("frmPaymentType", g_intPaymentTypeSplitterSize)
     End Sub
 
-    Private Sub frmParent_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPaymentType_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
         ResizeSplitContainer()
     End Sub
     ''' <summary>

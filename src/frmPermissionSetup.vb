@@ -41,7 +41,7 @@ Public Class frmPermissionSetup
         SplitContainer1.SplitterDistance = CInt(intFrmHeight * 0.2)
 
     End Sub
-    Private Sub frmParent_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmPermissionSetup_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
         ResizeSplitContainer()
 
@@ -260,7 +260,7 @@ Public Class frmPermissionSetup
     End Sub
 
 
-    Private Sub frmPrivileges_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPermissionSetup_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         PopulatedgPrivilege()
 

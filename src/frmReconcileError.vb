@@ -33,7 +33,7 @@ Public Class frmReconcileError
         ' the search header.
         SplitContainer1.SplitterDistance = intFormHeight * 0.07 '7 percent for the header
     End Sub
-    Private Sub frmParent_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmReconcileError_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ResizeSplitContainer()
     End Sub
 
@@ -153,7 +153,7 @@ Public Class frmReconcileError
                 Call Populatedg()
         End Select
     End Sub
-    Private Sub frmDaily_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmReconcileError_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Without KeyPreview the focused control would consume F3 before frmReconcileError_KeyDown
         ' sees it.
         KeyPreview = True

@@ -69,7 +69,7 @@ Public Class frmTimeSheetDaily
     ''' <summary>
     ''' Despite its name, this handles this form's own Resize.
     ''' </summary>
-    Private Sub frmParent_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmTimeSheetDaily_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
         ResizeSplitContainer()
 

@@ -41,7 +41,7 @@ Public Class frmTimeSheetWeekly
     ''' <summary>
     ''' Handles this form's own Resize. The handler below does the same for the parent form.
     ''' </summary>
-    Private Sub frmParent_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmTimeSheetWeekly_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         ResizeSplitContainer()
     End Sub
     Private Sub frmTimeSheetWeekly_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -330,7 +330,7 @@ Public Class frmTimeSheetWeekly
         End Try
 
     End Sub
-    Private Sub frmDaily_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTimeSheetWeekly_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Lets F3 reach the form's KeyDown handler even when a child control has focus.
         Me.KeyPreview = True
         ' The date is set before the first load so the week's query and the column captions use
