@@ -271,8 +271,6 @@ Public Class frmSummaryView
         Dim dstDataSet1 As DataSet = New DataSet
         Dim dstDataSet2 As DataSet = New DataSet
 
-        blnSelected = blnSelected
-
         Try
             dstDataSet = GetReconcileErrorContact(Me.txtName.Text, True)
             dstDataSet1 = GetReconcileErrorDataset(Me.txtName.Text, True)
