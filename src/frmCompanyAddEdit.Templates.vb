@@ -169,15 +169,9 @@ Partial Public Class frmCompanyAddEdit
                 _AddressCreatedDate = Me.ugcpAddressCreatedDate.Text
             End If
 
-            If String.IsNullOrEmpty(ugcpAddressModifiedDatetime.Text) Then
-                _AddressModifiedDatetime = Now()
-                dgAddress.ActiveRow.Cells("AddressModifiedDatetime").Value = _AddressModifiedDatetime
-                ugcpAddressModifiedDatetime.Update()
-            Else
-                _AddressModifiedDatetime = Now()
-                dgAddress.ActiveRow.Cells("AddressModifiedDatetime").Value = _AddressModifiedDatetime
-                ugcpAddressModifiedDatetime.Update()
-            End If
+            ' Every save, of a new or an existing row, stamps the modified date with Now.
+            dgAddress.ActiveRow.Cells("AddressModifiedDatetime").Value = _AddressModifiedDatetime
+            ugcpAddressModifiedDatetime.Update()
 
             If String.IsNullOrEmpty(ugcpCompanyID.Text) Then
                 ' A new row takes the form's company, and the value is also written to the row so
