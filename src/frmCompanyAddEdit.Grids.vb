@@ -313,8 +313,6 @@ Partial Public Class frmCompanyAddEdit
             clsxAddress.Delete(guidAddressID)
         Next
         m_lstDeletedAddressIDs.Clear()
-        ' Nothing on a Guid gives Guid.Empty, which clears the captured ID.
-        m_guidAddressID = Nothing
     End Sub
 
     Private Sub dgAddress_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles dgAddress.BeforeRowsDeleted
@@ -401,7 +399,6 @@ Partial Public Class frmCompanyAddEdit
             clsxContact.Update(guidContactID, objNewParams)
         Next
         m_lstDeletedContactIDs.Clear()
-        m_guidContactID = Nothing
     End Sub
 
     Private Sub dgContact_BeforeRowsDeleted(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeRowsDeletedEventArgs) Handles dgContact.BeforeRowsDeleted

@@ -102,8 +102,6 @@ Partial Public Class frmCompanyAddEdit
     ''' before passing it to a SqlClient parameter.
     ''' </summary>
     Private m_dtCompanyCreatedDate As DateTime
-    Private m_guidAddressID As Guid
-    Private m_guidContactID As Guid
     ''' <summary>
     ''' Declared without bounds, this array is Nothing until a picture is assigned, so check it
     ''' before reading Length or saving it.
