@@ -43,11 +43,7 @@ Partial Public Class frmCompanyAddEdit
             End If
         End If
 
-        Try
-            Me.SplitContainer1.SplitterDistance = g_intCompanyAddEditSplitterSize
-        Catch ex As ArgumentException
-        Catch ex As InvalidOperationException
-        End Try
+        SetSplitterDistance(Me.SplitContainer1, g_intCompanyAddEditSplitterSize)
     End Sub
 
     ''' <summary>

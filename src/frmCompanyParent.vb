@@ -56,11 +56,7 @@ Public Class frmCompanyParent
         End If
 
         ' Set splitter distance
-        Try
-            SplitContainer1.SplitterDistance = g_intCompanyParentSplitterSize1
-        Catch ex As ArgumentException
-        Catch ex As InvalidOperationException
-        End Try
+        SetSplitterDistance(SplitContainer1, g_intCompanyParentSplitterSize1)
 
         ' Get setup value
         If clsAppConfigSettings.ReadSetting("CompanyParentSize2") = Nothing Then
@@ -83,11 +79,7 @@ Public Class frmCompanyParent
         End If
 
         ' Set splitter distance
-        Try
-            SplitContainer2.SplitterDistance = g_intCompanyParentSplitterSize2
-        Catch ex As ArgumentException
-        Catch ex As InvalidOperationException
-        End Try
+        SetSplitterDistance(SplitContainer2, g_intCompanyParentSplitterSize2)
 
     End Sub
 

@@ -39,11 +39,7 @@ Public Class frmParent
         End If
         ' This runs on every resize except minimizing, so the splitter goes back to the stored or
         ' default width each time the window changes size.
-        Try
-            Me.SplitContainer1.SplitterDistance = g_intMainSplitterSize
-        Catch ex As ArgumentException
-        Catch ex As InvalidOperationException
-        End Try
+        SetSplitterDistance(Me.SplitContainer1, g_intMainSplitterSize)
     End Sub
 
     Private Sub frmParent_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

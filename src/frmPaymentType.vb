@@ -45,11 +45,7 @@ Public Class frmPaymentType
                 g_intPaymentTypeSplitterSize = clsAppConfigSettings.ReadSetting("frmPaymentType")
             End If
         End If
-        Try
-            SplitContainer1.SplitterDistance = g_intPaymentTypeSplitterSize
-        Catch ex As ArgumentException
-        Catch ex As InvalidOperationException
-        End Try
+        SetSplitterDistance(SplitContainer1, g_intPaymentTypeSplitterSize)
     End Sub
 
     Private Sub frmPaymentType_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed

@@ -53,11 +53,7 @@ Public Class frmSummaryView
 
         ' The value must lie between Panel1MinSize and the container width less Panel2MinSize, or
         ' the setter throws. In that case the current distance is kept.
-        Try
-            Me.SplitContainer1.SplitterDistance = mdlDisplayVariables.g_intSummaryViewSplitterSize
-        Catch ex As InvalidOperationException
-        Catch ex As ArgumentOutOfRangeException
-        End Try
+        SetSplitterDistance(Me.SplitContainer1, mdlDisplayVariables.g_intSummaryViewSplitterSize)
 
         If clsAppConfigSettings.ReadSetting("SummaryViewSize2") = Nothing Then
             If mdlDisplayVariables.g_intSummaryViewSplitterSize2 = 0 Then
@@ -85,11 +81,7 @@ Public Class frmSummaryView
             End If
         End If
 
-        Try
-            Me.SplitContainer2.SplitterDistance = mdlDisplayVariables.g_intSummaryViewSplitterSize2
-        Catch ex As InvalidOperationException
-        Catch ex As ArgumentOutOfRangeException
-        End Try
+        SetSplitterDistance(Me.SplitContainer2, mdlDisplayVariables.g_intSummaryViewSplitterSize2)
 
 
     End Sub

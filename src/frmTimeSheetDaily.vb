@@ -49,11 +49,7 @@ Public Class frmTimeSheetDaily
                 g_intTimeSheetDailySplitterSize = clsAppConfigSettings.ReadSetting("frmTimeSheetDaily")
             End If
         End If
-        Try
-            Me.SplitContainer1.SplitterDistance = g_intTimeSheetDailySplitterSize
-        Catch ex As ArgumentException
-        Catch ex As InvalidOperationException
-        End Try
+        SetSplitterDistance(Me.SplitContainer1, g_intTimeSheetDailySplitterSize)
 
     End Sub
 

@@ -23,11 +23,7 @@ Public Class frmTimeSheetWeekly
         End If
         ' Later resizes reapply the stored value, because the global only changes when the form
         ' closes.
-        Try
-            Me.SplitContainer1.SplitterDistance = g_intTimeSheetWeeklySplitterSize
-        Catch ex As ArgumentException
-        Catch ex As InvalidOperationException
-        End Try
+        SetSplitterDistance(Me.SplitContainer1, g_intTimeSheetWeeklySplitterSize)
     End Sub
     ''' <summary>
     ''' Saves the current splitter distance both for this session and in the settings for the next

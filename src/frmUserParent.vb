@@ -80,11 +80,7 @@ Public Class frmUserParent
             End If
 
         End If
-        Try
-            SplitContainer1.SplitterDistance = g_intUserParentSplitterSize1
-        Catch ex As ArgumentException
-        Catch ex As InvalidOperationException
-        End Try
+        SetSplitterDistance(SplitContainer1, g_intUserParentSplitterSize1)
 
         ' The second splitter defaults to three quarters of the form width, so 1008 pixels gives
         ' 756.
@@ -111,11 +107,7 @@ Public Class frmUserParent
             End If
 
         End If
-        Try
-            SplitContainer2.SplitterDistance = g_intUserParentSplitterSize2
-        Catch ex As ArgumentException
-        Catch ex As InvalidOperationException
-        End Try
+        SetSplitterDistance(SplitContainer2, g_intUserParentSplitterSize2)
 
     End Sub
 

@@ -10,11 +10,7 @@ Public Class frmUsersView
         Else
             If mdlDisplayVariables.g_intUsersViewSplitterSize = 0 Then mdlDisplayVariables.g_intUsersViewSplitterSize = CInt(clsAppConfigSettings.ReadSetting("frmUsersView"))
         End If
-        Try
-            Me.SplitContainer1.SplitterDistance = mdlDisplayVariables.g_intUsersViewSplitterSize
-        Catch ex As ArgumentException
-        Catch ex As InvalidOperationException
-        End Try
+        SetSplitterDistance(Me.SplitContainer1, mdlDisplayVariables.g_intUsersViewSplitterSize)
     End Sub
     Private Sub frmUsersView_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Save the size of the splitter to the application configuration file
