@@ -694,6 +694,8 @@ Module mdlTimeAndAttendance
 
                         If dblPaidTimeLeft <= dblContactWorkSpanTwoHalf Then
                             dblHoursPaidTwoHalf = dblPaidTimeLeft
+                        Else
+                            dblHoursPaidTwoHalf = dblContactWorkSpanTwoHalf
                         End If
 
                     End If
@@ -714,7 +716,9 @@ Module mdlTimeAndAttendance
             clstTransactions.Update(guidContactID, dtStartShift, dtEndShift)
 
         Catch ex As Exception
-
+            ' The cycle's rows stay active, so ProcessTransaction would find it again for ever; the
+            ' error ends this contact's pass instead and the cycle waits for a later run.
+            Throw
         End Try
 
     End Sub

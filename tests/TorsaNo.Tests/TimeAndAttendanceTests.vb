@@ -13,13 +13,13 @@ Public Class TimeAndAttendanceTests
         clstTransactions.Insert(dtWhen, clstTransactionType.GetID(strType), True, Now, "", False, guidContactID)
     End Sub
 
-    ' Gives the contact a payment type of 8 normal, 1 one-and-a-half and 2 double hours a day, but
-    ' decTuesdayNormal normal hours on Tuesday.
+    ' Gives the contact a payment type of 8 normal, 1 one-and-a-half, 2 double and half an hour
+    ' two-and-a-half a day, but decTuesdayNormal normal hours on Tuesday.
     Private Shared Sub GivePaymentType(ByVal guidContactID As Guid, ByVal decTuesdayNormal As Decimal)
         Dim guidPaymentTypeID As Guid = Guid.NewGuid
         clstPaymentType.Insert(guidPaymentTypeID, "Standard", False, False)
         For Each drDay As DataRow In clstDay.GetDataSet().Tables(0).Rows
-            clstlnkPaymentDay.Insert(guidPaymentTypeID, CType(drDay("DayID"), Guid), "", 0D, If(CStr(drDay("DayDescription")) = "Tuesday", decTuesdayNormal, 8D), 1D, 2D, 0D, 0D, True, Now, Now)
+            clstlnkPaymentDay.Insert(guidPaymentTypeID, CType(drDay("DayID"), Guid), "", 0D, If(CStr(drDay("DayDescription")) = "Tuesday", decTuesdayNormal, 8D), 1D, 2D, 0.5D, 0D, True, Now, Now)
         Next
         clstContactAddon.Insert(guidContactID, guidPaymentTypeID, "1", "1", True)
     End Sub
@@ -41,6 +41,9 @@ Public Class TimeAndAttendanceTests
         Clock(guidContactID, "Start Break", dtDay.AddHours(12))
         Clock(guidContactID, "End Break", dtDay.AddHours(12.5))
         Clock(guidContactID, "End Shift", dtDay.AddHours(18))
+        ' A week earlier, 840 minutes fill every tier.
+        Clock(guidContactID, "Start Shift", dtDay.AddDays(-7).AddHours(6))
+        Clock(guidContactID, "End Shift", dtDay.AddDays(-7).AddHours(20))
 
         TimeSheetReconcile()
 
@@ -48,6 +51,25 @@ Public Class TimeAndAttendanceTests
         Dim drTimeSheet As DataRow = Assert.Single(clstTimeSheet.GetDataSetWeeklyView(guidContactID, dtDay).Tables(0).Rows)
         Assert.Equal("600 30 480 60 30 0", String.Join(" ", drTimeSheet("TimeSheetShiftTotal"), drTimeSheet("TimeSheetBreakTotal"), drTimeSheet("TimeSheetNormalTime"), drTimeSheet("TimeSheetOneHalfTimes"), drTimeSheet("TimeSheetTwoTimes"), drTimeSheet("TimeSheetTwoHalfTimes")))
         Assert.Equal(4, clstTransactions.GetDataSet(guidContactID, dtDay, dtDay.AddDays(1), False).Tables(0).Rows.Count)
+        Dim drLongDay As DataRow = Assert.Single(clstTimeSheet.GetDataSetWeeklyView(guidContactID, dtDay.AddDays(-7)).Tables(0).Rows)
+        Assert.Equal("480 60 120 30", String.Join(" ", drLongDay("TimeSheetNormalTime"), drLongDay("TimeSheetOneHalfTimes"), drLongDay("TimeSheetTwoTimes"), drLongDay("TimeSheetTwoHalfTimes")))
+    End Sub
+
+    <Fact>
+    Public Sub ReconcileStopsAtACycleItCannotWorkOutAndKeepsItForALaterRun()
+        Dim guidContactID As Guid = NewContact("Customer")
+        GivePaymentType(guidContactID, 8D)
+        ' Payment days stored without a break default.
+        Using slcConnection As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & IO.Path.Combine(DatabaseFolder, "TorsaNo.db")), slcCommand As New Mono.Data.Sqlite.SqliteCommand("UPDATE tlnkPaymentDay SET lnkPaymentDayBreakDefault = NULL", slcConnection)
+            slcConnection.Open()
+            slcCommand.ExecuteNonQuery()
+        End Using
+        Dim dtDay As Date = Today.AddDays(-2)
+        Clock(guidContactID, "Start Shift", dtDay.AddHours(8))
+        Clock(guidContactID, "End Shift", dtDay.AddHours(16))
+
+        Assert.True(Threading.Tasks.Task.Run(AddressOf TimeSheetReconcile).Wait(30000))
+        Assert.Equal(2, clstTransactions.GetDataSet(guidContactID, dtDay, dtDay.AddDays(1), True).Tables(0).Rows.Count)
     End Sub
 
     <Fact>
