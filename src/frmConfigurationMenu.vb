@@ -333,7 +333,9 @@ Public Class frmConfigurationMenu
             Dim MainMenuOrder As Integer = Me.ugcpMainMenuOrder.Text
             Dim MainMenuIsActive As Boolean = Me.ugcpMainMenuIsActive.Text
 
-            clsappMainMenu.Update(MainMenuID, MainMenuKey, MainMenuDescription, MainMenuGroup, MainMenuLevel, MainMenuOrder, m_Picture, MainMenuIsActive, True, True, True)
+            ' The item keeps the module flags it has stored; the template does not edit them.
+            Dim drMenu As DataRow = clsappMainMenu.GetRecord(MainMenuID).Tables(0).Rows(0)
+            clsappMainMenu.Update(MainMenuID, MainMenuKey, MainMenuDescription, MainMenuGroup, MainMenuLevel, MainMenuOrder, m_Picture, MainMenuIsActive, drMenu.Field(Of Boolean?)("MainMenuIsAssetInventory"), drMenu.Field(Of Boolean?)("MainMenuIsTime"), drMenu.Field(Of Boolean?)("MainMenuIsPOS"))
             m_Picture = Nothing
             m_LoadedMenuID = Guid.Empty
 
@@ -396,7 +398,10 @@ Public Class frmConfigurationMenu
             Dim MainMenuOrder As Integer = Me.ugcpMainMenuOrder1.Text
             Dim MainMenuIsActive As Boolean = Me.ugcpMainMenuIsActive1.Text
 
-            clsappMainMenu.Update(MainMenuID, MainMenuKey, MainMenuDescription, MainMenuGroup, MainMenuLevel, MainMenuOrder, m_Picture, MainMenuIsActive, True, True, True)
+            ' The group keeps the picture and module flags it has stored; the template edits none
+            ' of them, and m_Picture may still hold an item's picture.
+            Dim drMenu As DataRow = clsappMainMenu.GetRecord(MainMenuID).Tables(0).Rows(0)
+            clsappMainMenu.Update(MainMenuID, MainMenuKey, MainMenuDescription, MainMenuGroup, MainMenuLevel, MainMenuOrder, drMenu.Field(Of Byte())("MainMenuPicture"), MainMenuIsActive, drMenu.Field(Of Boolean?)("MainMenuIsAssetInventory"), drMenu.Field(Of Boolean?)("MainMenuIsTime"), drMenu.Field(Of Boolean?)("MainMenuIsPOS"))
             m_Picture = Nothing
 
         Catch ex As Exception

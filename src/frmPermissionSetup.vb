@@ -165,8 +165,8 @@ Public Class frmPermissionSetup
             relation = New DataRelation("Menu", parentColumn, childColumn)
 
             ' The relation adds constraints: parent MainMenuGroup values must be unique and each
-            ' child group must have a parent. Otherwise this throws and the grid keeps its old
-            ' data.
+            ' child group must have a parent. Otherwise this throws, and the Catch empties the grid
+            ' so that it shows no other privilege's switches under the new name.
             dsMerge.Relations.Add(relation)
 
             dg.DataSource = dsMerge
@@ -176,7 +176,8 @@ Public Class frmPermissionSetup
             dg.Rows.ExpandAll(True)
 
         Catch ex As Exception
-
+            dg.DataSource = Nothing
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -445,7 +446,8 @@ Public Class frmPermissionSetup
                 Else
 
                     guidPrivilegeID = New Guid(ugcpPrivilegeID.Text)
-
+                    ' An edit keeps the privilege's own level.
+                    strLevel = ugcpPrivilegeLevel.Text
 
                     clsxPrivilege.Update(guidPrivilegeID, CInt(strLevel), strDescription)
                     ' -- Save to permission link table

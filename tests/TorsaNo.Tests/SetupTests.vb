@@ -150,7 +150,67 @@ Public Class SetupTests
             DoubleClickGridRow(frm.dgPrivilege, RowWith(frm.dgPrivilege.Rows, "PrivilegeDescription", "Viewer"))
             frm.btnTemplateOk.PerformClick()
             Assert.Equal({intMenus, intMenus, intMenus}, Links())
+
+            ' A new description keeps the level that Viewer got as the third privilege.
+            DoubleClickGridRow(frm.dgPrivilege, RowWith(frm.dgPrivilege.Rows, "PrivilegeDescription", "Viewer"))
+            frm.ugcpPrivilegeDescription.Text = "Viewers"
+            frm.btnTemplateOk.PerformClick()
+            Assert.Equal(3, CInt(clsxPrivilege.GetDataSet().Tables(0).Select("PrivilegeDescription = 'Viewers'").Single()("PrivilegeLevel")))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub APrivilegeWhoseMenuCannotBeLoadedShowsTheErrorAndNoOtherPrivilegesSwitches()
+        clsxPrivilege.Insert(Guid.NewGuid, 2, "Clerk")
+        Using frmHost As Form = ShowForm(New Form With {.Size = New Drawing.Size(1000, 800)}), frm As frmPermissionSetup = ShowChild(frmHost, New frmPermissionSetup(frmHost))
+            DoubleClickGridRow(frm.dgPrivilege, RowWith(frm.dgPrivilege.Rows, "PrivilegeID", s_guidAdministrator))
+            frm.btnTemplateCancel.PerformClick()
+            ' An item of a group that has no group menu cannot be related to one.
+            clsappMainMenu.Insert(Guid.NewGuid, "Orphan", "Orphan", 9, 2, 1, Nothing, True, False, True, False)
+
+            AnswerNextMessageBox("OK")
+            DoubleClickGridRow(frm.dgPrivilege, RowWith(frm.dgPrivilege.Rows, "PrivilegeDescription", "Clerk"))
+            frm.btnTemplateCancel.PerformClick()
+
+            Assert.Equal("Set Permission : Clerk", frm.lblStatus.Text)
+            Assert.Equal(0, frm.dg.Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MainMenuSetupSavesAGroupAndAnItemWithTheirOwnPictureAndModules()
+        Dim guidSetup As New Guid("60000000-0000-0000-0000-000000000003")
+        Dim guidUsers As New Guid("60000000-0000-0000-0000-000000000032")
+        Dim dicPictures As New Dictionary(Of Guid, Byte())
+        For Each guidMenu As Guid In {guidSetup, guidUsers}
+            Using bmp As New Drawing.Bitmap(2, 2), msPicture As New IO.MemoryStream
+                bmp.SetPixel(0, 0, If(guidMenu = guidSetup, Drawing.Color.Red, Drawing.Color.Blue))
+                bmp.Save(msPicture, Drawing.Imaging.ImageFormat.Png)
+                dicPictures(guidMenu) = msPicture.ToArray()
+            End Using
+            Dim drMenu As DataRow = clsappMainMenu.GetRecord(guidMenu).Tables(0).Rows(0)
+            clsappMainMenu.Update(guidMenu, drMenu("MainMenuKey"), drMenu("MainMenuDescription"), drMenu("MainMenuGroup"), drMenu("MainMenuLevel"), drMenu("MainMenuOrder"), dicPictures(guidMenu), True, False, True, False)
+        Next
+
+        Using cfg As New TestConfig, frmHost As Form = ShowForm(New Form With {.Size = New Drawing.Size(1000, 800)}), frm As frmConfigurationMenu = ShowChild(frmHost, New frmConfigurationMenu(frmHost))
+            ' Users' template loads its picture and is cancelled; then the group and the item are saved.
+            DoubleClickGridRow(frm.dgLevel1, RowWith(frm.dgLevel1.Rows, "MainMenuID", guidSetup))
+            frm.btnTemplateCancel1.PerformClick()
+            DoubleClickGridRow(frm.dgLevel2, RowWith(frm.dgLevel2.Rows, "MainMenuID", guidUsers))
+            frm.btnTemplateCancel.PerformClick()
+            DoubleClickGridRow(frm.dgLevel1, RowWith(frm.dgLevel1.Rows, "MainMenuID", guidSetup))
+            frm.ugcpMainMenuDescription1.Text = "Settings"
+            frm.btnTemplateOk1.PerformClick()
+            DoubleClickGridRow(frm.dgLevel2, RowWith(frm.dgLevel2.Rows, "MainMenuID", guidUsers))
+            frm.btnTemplateOk.PerformClick()
+        End Using
+
+        For Each guidMenu As Guid In {guidSetup, guidUsers}
+            Dim drMenu As DataRow = clsappMainMenu.GetRecord(guidMenu).Tables(0).Rows(0)
+            Assert.Equal(dicPictures(guidMenu), drMenu("MainMenuPicture"))
+            Assert.Equal("False True False", String.Join(" ", drMenu("MainMenuIsAssetInventory"), drMenu("MainMenuIsTime"), drMenu("MainMenuIsPOS")))
+        Next
+        Assert.Equal("Settings", clsappMainMenu.GetRecord(guidSetup).Tables(0).Rows(0)("MainMenuDescription"))
     End Sub
 
     <Fact>
