@@ -173,6 +173,8 @@ Public Class frmUserParent
             m_dsMessage = New DataSet
             m_dsMessage = clstMessage.GetDailyMessages()
             m_dtDate = Now()
+            ' The new set may hold fewer rows, so the rotation starts again at its first.
+            m_intMessage = 0
         End If
         DisplayText()
         tmrMessage.Enabled = True
@@ -282,7 +284,9 @@ Public Class frmUserParent
 
         ' Incremented before display, so frame 0 is shown only when the run ends. A 40-character
         ' message runs 39 ticks of 50 ms, about 2 seconds, inside the 5-second message interval.
-        intPosition = intPosition + 1
+        ' The count wraps within the frames, which a one-character message or a shorter message
+        ' that arrives during a long one's run would otherwise overrun.
+        intPosition = (intPosition + 1) Mod (UBound(strDisplayText) + 1)
         lblMessage.Text = strDisplayText(intPosition)
         If intPosition = UBound(strDisplayText) Then
             intPosition = 0
@@ -664,8 +668,8 @@ Public Class frmUserParent
     End Sub
 
     Private Sub frmUserParent_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' If any step throws, the rest of Load is skipped without a message, including ShowForm,
-        ' so no keypad appears.
+        ' If any step throws, the rest of Load is skipped, including ShowForm, so no keypad
+        ' appears, and the error is shown.
         Try
 
             ' The clock refreshes every second and the message rotates every 5 seconds.
@@ -690,7 +694,7 @@ Public Class frmUserParent
             ShowForm()
 
         Catch ex As System.Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

@@ -64,6 +64,35 @@ Public Class KioskTests
     End Sub
 
     <Fact>
+    Public Sub AOneCharacterMessageScrollsAndRestsOnItsFrame()
+        clstMessage.Insert("A", Nothing, Today, Today, True)
+        ' The first message shows on the message timer's first tick, 5 seconds after load, and
+        ' scrolls on the scroll timer's ticks, which throw out of Pump if they overrun.
+        Using frmMessage As frmUserParent = ShowForm(New frmUserParent)
+            Dim dtUntil As Date = Now.AddSeconds(6)
+            Do While Now < dtUntil
+                Pump()
+                Threading.Thread.Sleep(20)
+            Loop
+            Assert.Equal("A ", frmMessage.lblMessage.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AKioskThatCannotReadTheDatabaseSaysSoInsteadOfShowingNoKeypad()
+        g_strConnectionString = "Data Source=" & DatabaseFolder & ";Initial Catalog=Missing"
+        Dim blnShown As Boolean = False
+        Dim CloseMessage = Sub(frm As System.Windows.Forms.Form)
+                               blnShown = True
+                               frm.Close()
+                           End Sub
+        Using tmrMessage As System.Windows.Forms.Timer = WhenShown(Function(frm) frm.GetType().DeclaringType Is GetType(System.Windows.Forms.MessageBox), CloseMessage),
+              frmBroken As frmUserParent = ShowForm(New frmUserParent)
+            Assert.True(blnShown)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnUnknownCodeRecordsNothingAndShowsTheKeypadAgain()
         KeyIn("5555")
 
